@@ -1,0 +1,30 @@
+namespace TVCLib
+{
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    
+    /// <summary>
+    /// The Guid must match the component's event interface.
+    /// </summary>
+    [Guid("DFEB0DA5-D648-11D4-9C5F-EA48B7E9393D")]
+    [TypeLibType(4096)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [ComImport()]
+    public interface _DTvcEvents
+    {
+        
+        /// <summary>
+        /// Events are matched by this dispatch id, not the method name, so changing it stops
+        /// delivery.
+        /// </summary>
+        [DispId(1)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ServiceRequest();
+    }
+    
+    /// <summary>
+    /// Wrapper delegate for event _DTvcEvents::ServiceRequest
+    /// </summary>
+    [ComVisible(false)]
+    public delegate void _DTvcEvents_ServiceRequestEventHandler();
+}
