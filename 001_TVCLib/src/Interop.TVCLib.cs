@@ -27,4 +27,16 @@ namespace TVCLib
     /// </summary>
     [ComVisible(false)]
     public delegate void _DTvcEvents_ServiceRequestEventHandler();
+
+    /// <summary>
+    /// The source interface as .NET events: adding a handler goes through the event provider,
+    /// which advises the control's connection point.
+    /// </summary>
+    [ComEventInterface(typeof(_DTvcEvents), typeof(_DTvcEvents_EventProvider))]
+    [ComVisible(false)]
+    [TypeLibType(16)]
+    public interface _DTvcEvents_Event
+    {
+        event _DTvcEvents_ServiceRequestEventHandler ServiceRequest;
+    }
 }

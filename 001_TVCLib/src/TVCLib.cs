@@ -78,6 +78,126 @@ namespace TVCLib
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(-552)]
         void AboutBox();
+
+        [DispId(7)]
+        object FindList { get; set; }
+        [DispId(1)]
+        int SearchCriterion { get; set; }
+        [DispId(8)]
+        string Descriptor { get; set; }
+        [DispId(9)]
+        int ComponentVersion { get; set; }
+        [DispId(10)]
+        int SpecVersion { get; set; }
+        [DispId(11)]
+        int LockState { get; set; }
+        [DispId(12)]
+        short SoftwareManufacturerID { get; set; }
+        [DispId(14)]
+        int Timeout { get; set; }
+        [DispId(15)]
+        short HardwareInterfaceNumber { get; set; }
+        [DispId(16)]
+        string HardwareInterfaceName { get; set; }
+        [DispId(17)]
+        short HardwareInterfaceType { get; set; }
+        [DispId(18)]
+        string ResourceName { get; set; }
+        [DispId(19)]
+        string SessionType { get; set; }
+        [DispId(20)]
+        int MaximumQueueLength { get; set; }
+        [DispId(21)]
+        int BytesAvailable { get; set; }
+        [DispId(22)]
+        int BaudRate { get; set; }
+        [DispId(23)]
+        short DataBits { get; set; }
+        [DispId(24)]
+        VI_STATE ClearToSendState { get; set; }
+        [DispId(25)]
+        VI_STATE DataCarrierDetectState { get; set; }
+        [DispId(26)]
+        VI_STATE DataSetReadyState { get; set; }
+        [DispId(27)]
+        VI_STATE DataTerminalReadyState { get; set; }
+        [DispId(28)]
+        ASRL_END EndIn { get; set; }
+        [DispId(29)]
+        ASRL_END EndOut { get; set; }
+        [DispId(30)]
+        ASRL_FLOW FlowControl { get; set; }
+        [DispId(31)]
+        ASRL_PARITY Parity { get; set; }
+        [DispId(32)]
+        VI_STATE RingIndicatorState { get; set; }
+        [DispId(33)]
+        VI_STATE RequestToSendState { get; set; }
+        [DispId(34)]
+        ASRL_STOP_BIT StopBits { get; set; }
+        [DispId(35)]
+        short PrimaryAddress { get; set; }
+        [DispId(36)]
+        VI_STATE RENState { get; set; }
+        [DispId(37)]
+        bool RepeatedAddressingEnabled { get; set; }
+        [DispId(38)]
+        short SecondaryAddress { get; set; }
+        [DispId(39)]
+        bool UnaddressingEnabled { get; set; }
+        [DispId(40)]
+        string Address { get; set; }
+        [DispId(41)]
+        string Hostname { get; set; }
+        [DispId(42)]
+        string DeviceName { get; set; }
+        [DispId(43)]
+        string ReplacementCharacter { get; set; }
+        [DispId(44)]
+        string XONCharacter { get; set; }
+        [DispId(45)]
+        string XOFFCharacter { get; set; }
+        [DispId(46)]
+        bool SendEndEnabled { get; set; }
+        [DispId(47)]
+        string TerminationCharacter { get; set; }
+        [DispId(48)]
+        bool TerminationCharacterEnabled { get; set; }
+        [DispId(49)]
+        string InstrumentManufacturer { get; set; }
+        [DispId(50)]
+        string InstrumentModel { get; set; }
+        [DispId(51)]
+        int Status { get; set; }
+        [DispId(2)]
+        bool YModelEnabled { get; set; }
+        [DispId(3)]
+        double YOffset { get; set; }
+        [DispId(4)]
+        double YMult { get; set; }
+        [DispId(5)]
+        double YZero { get; set; }
+        [DispId(6)]
+        bool EnableExceptions { get; set; }
+        [DispId(52)]
+        bool FileAppendEnabled { get; set; }
+        [DispId(71)]
+        string InstrumentSettings { get; set; }
+        /// <summary>
+        /// The parameterized Attribute property, as its two accessors.
+        /// </summary>
+        [DispId(69)]
+        object get_Attribute(ATTRIBUTE_TYPE type);
+        [DispId(69)]
+        void set_Attribute(ATTRIBUTE_TYPE type, object param0);
+    }
+
+    /// <summary>
+    /// The control's class interface: `New Tvc` creates the class its CoClass names.
+    /// </summary>
+    [ComImport, Guid("DFEB0DA4-D648-11D4-9C5F-EA48B7E9393D"), CoClass(typeof(SimulatedTvc))]
+    public interface Tvc : _DTvc, _DTvcEvents_Event
+    {
     }
 
     /// <summary>
@@ -128,26 +248,69 @@ namespace TVCLib
             this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
         }
 
-        public void add_ServiceRequest(_DTvcEvents_ServiceRequestEventHandler handler)
+        public event _DTvcEvents_ServiceRequestEventHandler ServiceRequest
         {
-            // Both add and remove lock on this object, so the connection point, the list and the
-            // cookies change together.
-            lock(this)
+            add
             {
-                // The connection point is looked up lazily on the first add. It is looked up again
-                // after the last handler has been removed.
-                if (this.m_ConnectionPoint == null)
+                // Both add and remove lock on this object, so the connection point, the list and the
+                // cookies change together.
+                lock(this)
                 {
-                    this.Init();
+                    // The connection point is looked up lazily on the first add. It is looked up again
+                    // after the last handler has been removed.
+                    if (this.m_ConnectionPoint == null)
+                    {
+                        this.Init();
+                    }
+                    _DTvcEvents_SinkHelper helper = new _DTvcEvents_SinkHelper();
+                    int pdwCookie = 0;
+                    this.m_ConnectionPoint.Advise(helper, out pdwCookie);
+                    // The cookie is the only handle Unadvise accepts, so it must be kept with the
+                    // helper.
+                    helper.m_dwCookie = pdwCookie;
+                    helper.m_ServiceRequestDelegate = value;
+                    this.m_aEventSinkHelpers.Add(helper);
                 }
-                _DTvcEvents_SinkHelper helper = new _DTvcEvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                // The cookie is the only handle Unadvise accepts, so it must be kept with the
-                // helper.
-                helper.m_dwCookie = pdwCookie;
-                helper.m_ServiceRequestDelegate = handler;
-                this.m_aEventSinkHelpers.Add(helper);
+            }
+            remove
+            {
+                lock(this)
+                {
+                    // The list is null before the first add and after the last remove, so removing
+                    // then does nothing.
+                    if(m_aEventSinkHelpers != null)
+                    {
+                        // The count is taken before the loop. This is safe because the loop breaks
+                        // right after RemoveAt, so the stale count is never used to index the shorter
+                        // list.
+                        int count = m_aEventSinkHelpers.Count;
+                        for (int i = 0; i < count; i++)
+                        {
+                            _DTvcEvents_SinkHelper helper = (_DTvcEvents_SinkHelper)this.m_aEventSinkHelpers[i];
+                            // Delegate equality compares target and method, so a new delegate built
+                            // from the same method and target also matches.
+                            if ((helper.m_ServiceRequestDelegate != null) && helper.m_ServiceRequestDelegate.Equals(value))
+                            {
+                                this.m_aEventSinkHelpers.RemoveAt(i);
+                                // Unadvise runs after RemoveAt. If it throws, the helper is already
+                                // gone from the list but may still be advised.
+                                this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                // A count of 1 before removal means the list is now empty. The
+                                // connection point is released and both fields are cleared so the next
+                                // add runs Init again.
+                                if(count == 1)
+                                {
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                    this.m_ConnectionPoint = null;
+                                    this.m_aEventSinkHelpers = null;
+                                }
+                                // Only the first matching helper is removed. A handler added twice
+                                // must be removed twice.
+                                break;
+                            }
+                        }
+                    }
+                }
             }
         }
 
@@ -163,51 +326,43 @@ namespace TVCLib
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
-        public void remove_ServiceRequest(_DTvcEvents_ServiceRequestEventHandler handler)
+        public void Dispose()
+        {
+            this.Cleanup();
+            System.GC.SuppressFinalize(this);
+        }
+
+        ~_DTvcEvents_EventProvider()
+        {
+            this.Cleanup();
+        }
+
+        /// <summary>
+        /// Unadvises every sink still in the list and releases the connection point, so the
+        /// control holds no sink of this provider afterwards. A finalizer must not throw, so a
+        /// failure here is dropped.
+        /// </summary>
+        private void Cleanup()
         {
             lock(this)
             {
-                // The list is null before the first add and after the last remove, so removing
-                // then does nothing.
-                if(m_aEventSinkHelpers != null)
+                try
                 {
-                    // The count is taken before the loop. This is safe because the loop breaks
-                    // right after RemoveAt, so the stale count is never used to index the shorter
-                    // list.
-                    int count = m_aEventSinkHelpers.Count;
-                    for (int i = 0; i < count; i++)
+                    if (this.m_ConnectionPoint != null)
                     {
-                        _DTvcEvents_SinkHelper helper = (_DTvcEvents_SinkHelper)this.m_aEventSinkHelpers[i];
-                        // Delegate equality compares target and method, so a new delegate built
-                        // from the same method and target also matches.
-                        if ((helper.m_ServiceRequestDelegate != null) && helper.m_ServiceRequestDelegate.Equals(handler))
+                        foreach (_DTvcEvents_SinkHelper helper in this.m_aEventSinkHelpers)
                         {
-                            this.m_aEventSinkHelpers.RemoveAt(i);
-                            // Unadvise runs after RemoveAt. If it throws, the helper is already
-                            // gone from the list but may still be advised.
                             this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                            // A count of 1 before removal means the list is now empty. The
-                            // connection point is released and both fields are cleared so the next
-                            // add runs Init again.
-                            if(count == 1)
-                            {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                this.m_ConnectionPoint = null;
-                                this.m_aEventSinkHelpers = null;
-                            }
-                            // Only the first matching helper is removed. A handler added twice
-                            // must be removed twice.
-                            break;
                         }
+                        this.m_aEventSinkHelpers = null;
+                        System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                     }
                 }
+                catch (System.Exception)
+                {
+                }
+                this.m_ConnectionPoint = null;
             }
-        }
-
-         public void Dispose()
-        {
-            this.Finalize();
-            System.GC.SuppressFinalize(this);
         }
     }
 
@@ -281,6 +436,117 @@ namespace TVCLib
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(59)]
         public virtual extern void GetWaveform(CHANNEL chan, [MarshalAs(UnmanagedType.Struct)] ref object wfm, ref double xincr, ref int trigPos, [MarshalAs(UnmanagedType.BStr)] ref string vUnits, [MarshalAs(UnmanagedType.BStr)] ref string hUnits);
+        [DispId(7)]
+        public virtual extern object FindList { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(1)]
+        public virtual extern int SearchCriterion { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(8)]
+        public virtual extern string Descriptor { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(9)]
+        public virtual extern int ComponentVersion { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(10)]
+        public virtual extern int SpecVersion { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(11)]
+        public virtual extern int LockState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(12)]
+        public virtual extern short SoftwareManufacturerID { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(14)]
+        public virtual extern int Timeout { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(15)]
+        public virtual extern short HardwareInterfaceNumber { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(16)]
+        public virtual extern string HardwareInterfaceName { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(17)]
+        public virtual extern short HardwareInterfaceType { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(18)]
+        public virtual extern string ResourceName { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(19)]
+        public virtual extern string SessionType { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(20)]
+        public virtual extern int MaximumQueueLength { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(21)]
+        public virtual extern int BytesAvailable { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(22)]
+        public virtual extern int BaudRate { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(23)]
+        public virtual extern short DataBits { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(24)]
+        public virtual extern VI_STATE ClearToSendState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(25)]
+        public virtual extern VI_STATE DataCarrierDetectState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(26)]
+        public virtual extern VI_STATE DataSetReadyState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(27)]
+        public virtual extern VI_STATE DataTerminalReadyState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(28)]
+        public virtual extern ASRL_END EndIn { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(29)]
+        public virtual extern ASRL_END EndOut { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(30)]
+        public virtual extern ASRL_FLOW FlowControl { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(31)]
+        public virtual extern ASRL_PARITY Parity { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(32)]
+        public virtual extern VI_STATE RingIndicatorState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(33)]
+        public virtual extern VI_STATE RequestToSendState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(34)]
+        public virtual extern ASRL_STOP_BIT StopBits { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(35)]
+        public virtual extern short PrimaryAddress { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(36)]
+        public virtual extern VI_STATE RENState { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(37)]
+        public virtual extern bool RepeatedAddressingEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(38)]
+        public virtual extern short SecondaryAddress { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(39)]
+        public virtual extern bool UnaddressingEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(40)]
+        public virtual extern string Address { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(41)]
+        public virtual extern string Hostname { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(42)]
+        public virtual extern string DeviceName { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(43)]
+        public virtual extern string ReplacementCharacter { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(44)]
+        public virtual extern string XONCharacter { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(45)]
+        public virtual extern string XOFFCharacter { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(46)]
+        public virtual extern bool SendEndEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(47)]
+        public virtual extern string TerminationCharacter { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(48)]
+        public virtual extern bool TerminationCharacterEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(49)]
+        public virtual extern string InstrumentManufacturer { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(50)]
+        public virtual extern string InstrumentModel { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(51)]
+        public virtual extern int Status { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern bool YModelEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(3)]
+        public virtual extern double YOffset { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(4)]
+        public virtual extern double YMult { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(5)]
+        public virtual extern double YZero { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(6)]
+        public virtual extern bool EnableExceptions { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(52)]
+        public virtual extern bool FileAppendEnabled { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(71)]
+        public virtual extern string InstrumentSettings { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(69)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        public virtual extern object get_Attribute(ATTRIBUTE_TYPE type);
+        [DispId(69)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        public virtual extern void set_Attribute(ATTRIBUTE_TYPE type, object param0);
+        public virtual extern event _DTvcEvents_ServiceRequestEventHandler ServiceRequest;
     }
 
     [Guid("F0F97F8E-9383-11D2-AB42-00805FC73D0C")]

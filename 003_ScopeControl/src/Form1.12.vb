@@ -112,10 +112,10 @@ Partial Public Class Form1
             If Not ConvCheck Then GoTo BadTime
 
             'Performs selected operation on Data Sets returns result in form of array
-            If Frm_wavemath.Opt_Sum.Checked Then newarray = WaveMath.Arithmetic.SumOf(array1, array2)
-            If Frm_wavemath.Opt_Diff.Checked Then newarray = WaveMath.Arithmetic.DiffOf(array1, array2)
-            If Frm_wavemath.Opt_Prod.Checked Then newarray = WaveMath.Arithmetic.ProdOf(array1, array2)
-            If Frm_wavemath.Opt_Div.Checked Then newarray = WaveMath.Arithmetic.DivOf(array1, array2)
+            If Frm_wavemath.Opt_Sum.Checked Then newarray = WaveMath.ArrayMath.SumOf(array1, array2)
+            If Frm_wavemath.Opt_Diff.Checked Then newarray = WaveMath.ArrayMath.DiffOf(array1, array2)
+            If Frm_wavemath.Opt_Prod.Checked Then newarray = WaveMath.ArrayMath.ProdOf(array1, array2)
+            If Frm_wavemath.Opt_Div.Checked Then newarray = WaveMath.ArrayMath.DivOf(array1, array2)
 
             'Writes operation information to log string
             If Frm_wavemath.Opt_Sum.Checked Then logstring = _
@@ -134,10 +134,10 @@ Partial Public Class Form1
         'If second operand is a constant then performs necessary operation on inputted constant and stores in local variables
         If ConstFound Then
             'Performs selected operation on Data Set with constant returns result in form of array
-            If Frm_wavemath.Opt_Sum.Checked Then newarray = WaveMath.Arithmetic.SumCOf(array1, constant)
-            If Frm_wavemath.Opt_Diff.Checked Then newarray = WaveMath.Arithmetic.DiffCOf(array1, constant)
-            If Frm_wavemath.Opt_Prod.Checked Then newarray = WaveMath.Arithmetic.ProdCOf(array1, constant)
-            If Frm_wavemath.Opt_Div.Checked Then newarray = WaveMath.Arithmetic.DivCOf(array1, constant)
+            If Frm_wavemath.Opt_Sum.Checked Then newarray = WaveMath.ArrayMath.SumCOf(array1, constant)
+            If Frm_wavemath.Opt_Diff.Checked Then newarray = WaveMath.ArrayMath.DiffCOf(array1, constant)
+            If Frm_wavemath.Opt_Prod.Checked Then newarray = WaveMath.ArrayMath.ProdCOf(array1, constant)
+            If Frm_wavemath.Opt_Div.Checked Then newarray = WaveMath.ArrayMath.DivCOf(array1, constant)
 
             'Writes operation information to log string
             If Frm_wavemath.Opt_Sum.Checked Then _

@@ -1372,7 +1372,6 @@ Partial Public Class Form1
         Me.Controls.Add(Me.StatusBar1)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Picture1)
-        Me.Controls.Add(Me.Tvc1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Menu = Me.MainMenu1
         Me.Name = "Form1"
