@@ -17,6 +17,9 @@ namespace TVCLib
         const double TimePerDiv = 1e-3;
         const int LevelsPerDiv = 25;
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
+        // Replies carry the instrument's bytes as text through the ANSI code page, as the VISA
+        // control gives them.
+        static readonly Encoding Ansi = Encoding.GetEncoding(1252);
 
         readonly Dictionary<string, double> scale = new Dictionary<string, double> { { "ch1", 0.5 }, { "ch2", 0.2 }, { "ch3", 0.5 }, { "ch4", 0.1 } };
         readonly Dictionary<string, double> position = new Dictionary<string, double>();
@@ -109,8 +112,8 @@ namespace TVCLib
         public string ReadString() { Session(); string r = pending; pending = ""; return r; }
         public string Query(string cmd) { WriteString(cmd); return ReadString(); }
         public string ReadPartialString(int length) { Session(); string r = pending.Substring(0, Math.Min(length, pending.Length)); pending = pending.Substring(r.Length); return r; }
-        public object ReadByteArray(int maxElements) { return Encoding.GetEncoding(28591).GetBytes(ReadPartialString(maxElements)); }
-        public void WriteByteArray(object Buffer) { WriteString(Encoding.GetEncoding(28591).GetString((byte[])Buffer)); }
+        public object ReadByteArray(int maxElements) { return Ansi.GetBytes(ReadPartialString(maxElements)); }
+        public void WriteByteArray(object Buffer) { WriteString(Ansi.GetString((byte[])Buffer)); }
         public string StatusDescriptor(int Status) { return Status == 0 ? "VI_SUCCESS" : "VISA error " + Status.ToString("X8"); }
         public void AboutBox() { }
 
@@ -231,10 +234,10 @@ namespace TVCLib
         string Curve(string ch)
         {
             double[] v = Samples(ch);
-            var sb = new StringBuilder("#4" + Points.ToString("0000", Inv));
-            for (int i = start - 1; i < stop; i++)
-                sb.Append((char)Clip((int)Math.Round(v[i] / YMultOf(ch) + YOffOf(ch)), 0, 255));
-            return sb.ToString();
+            var raw = new byte[Math.Max(0, stop - start + 1)];
+            for (int i = 0; i < raw.Length; i++)
+                raw[i] = (byte)Clip((int)Math.Round(v[start - 1 + i] / YMultOf(ch) + YOffOf(ch)), 0, 255);
+            return "#4" + Points.ToString("0000", Inv) + Ansi.GetString(raw);
         }
 
         void NewAcquisition()

@@ -28,6 +28,10 @@ Partial Public Class Form1
         Frm_Scopes.WfmCmd1 = GetSetting("ScopeComm", "Scope1", "ScopeWfmCmd", "1")
         Frm_Scopes.Txt_NP1.Text = GetSetting("ScopeComm", "Scope1", "ScopeNP", "2500")
         Frm_Scopes.Txt_BD1.Text = GetSetting("ScopeComm", "Scope1", "ScopeBD", "8")
+        ' The stored formula and query choices go back onto the option buttons, which the scope
+        ' menu items read.
+        If Frm_Scopes.XSMethod1 = "2" Then Frm_Scopes.Opt_XS1_2.Checked = True Else Frm_Scopes.Opt_XS1_1.Checked = True
+        If Frm_Scopes.WfmCmd1 = "2" Then Frm_Scopes.Opt_cmd1_2.Checked = True Else Frm_Scopes.Opt_cmd1_1.Checked = True
         Mnu_Scope1.Text = Frm_Scopes.Txt_SN1.Text
 
         Frm_Scopes.Txt_SN2.Text = GetSetting("ScopeComm", "Scope2", "ScopeName", "scope2")
@@ -38,6 +42,9 @@ Partial Public Class Form1
         Frm_Scopes.WfmCmd2 = GetSetting("ScopeComm", "Scope2", "ScopeWfmCmd", "2")
         Frm_Scopes.Txt_NP2.Text = GetSetting("ScopeComm", "Scope2", "ScopeNP", "2000")
         Frm_Scopes.Txt_BD2.Text = GetSetting("ScopeComm", "Scope2", "ScopeBD", "8")
+        If Frm_Scopes.XSMethod2 = "2" Then Frm_Scopes.Opt_XS2_2.Checked = True Else Frm_Scopes.Opt_XS2_1.Checked = True
+        If Frm_Scopes.WfmCmd2 = "2" Then Frm_Scopes.Opt_cmd2_2.Checked = True Else Frm_Scopes.Opt_cmd2_1.Checked = True
+        Mnu_Scope2.Text = Frm_Scopes.Txt_SN2.Text
 
         Frm_Scopes.Txt_SN3.Text = GetSetting("ScopeComm", "Scope3", "ScopeName", "scope3")
         If Frm_Scopes.Txt_SN3.Text = "" Then Frm_Scopes.Txt_SN3.Text = "Scope3"
@@ -46,6 +53,9 @@ Partial Public Class Form1
         Frm_Scopes.WfmCmd3 = GetSetting("ScopeComm", "Scope3", "ScopeWfmCmd", "1")
         Frm_Scopes.Txt_NP3.Text = GetSetting("ScopeComm", "Scope3", "ScopeNP", "2500")
         Frm_Scopes.Txt_BD3.Text = GetSetting("ScopeComm", "Scope3", "ScopeBD", "8")
+        If Frm_Scopes.XSMethod3 = "2" Then Frm_Scopes.Opt_XS3_2.Checked = True Else Frm_Scopes.Opt_XS3_1.Checked = True
+        If Frm_Scopes.WfmCmd3 = "2" Then Frm_Scopes.Opt_cmd3_2.Checked = True Else Frm_Scopes.Opt_cmd3_1.Checked = True
+        Mnu_Scope3.Text = Frm_Scopes.Txt_SN3.Text
 
         Frm_Scopes.Txt_SN4.Text = GetSetting("ScopeComm", "Scope4", "ScopeName", "scope4")
         If Frm_Scopes.Txt_SN4.Text = "" Then Frm_Scopes.Txt_SN4.Text = "Scope4"
@@ -54,6 +64,9 @@ Partial Public Class Form1
         Frm_Scopes.WfmCmd4 = GetSetting("ScopeComm", "Scope4", "ScopeWfmCmd", "1")
         Frm_Scopes.Txt_NP4.Text = GetSetting("ScopeComm", "Scope4", "ScopeNP", "2500")
         Frm_Scopes.Txt_BD4.Text = GetSetting("ScopeComm", "Scope4", "ScopeBD", "8")
+        If Frm_Scopes.XSMethod4 = "2" Then Frm_Scopes.Opt_XS4_2.Checked = True Else Frm_Scopes.Opt_XS4_1.Checked = True
+        If Frm_Scopes.WfmCmd4 = "2" Then Frm_Scopes.Opt_cmd4_2.Checked = True Else Frm_Scopes.Opt_cmd4_1.Checked = True
+        Mnu_Scope4.Text = Frm_Scopes.Txt_SN4.Text
 
         ' Only the exact strings scope1 to scope4 select a scope. Any other value, including the
         ' empty default, leaves the selection as it was.

@@ -68,6 +68,7 @@ Partial Public Class Form1
         Me.Mnu_Scope4 = New System.Windows.Forms.MenuItem
         Me.MenuItem4 = New System.Windows.Forms.MenuItem
         Me.Mnu_AddScope = New System.Windows.Forms.MenuItem
+        Me.Mnu_Reset = New System.Windows.Forms.MenuItem
         Me.Mnu_GraphProperties = New System.Windows.Forms.MenuItem
         Me.Mnu_Special = New System.Windows.Forms.MenuItem
         Me.Mnu_AdvOps = New System.Windows.Forms.MenuItem
@@ -86,6 +87,7 @@ Partial Public Class Form1
         Me.Mnu_RemoveStats = New System.Windows.Forms.MenuItem
         Me.Mnu_Log = New System.Windows.Forms.MenuItem
         Me.Mnu_WaveMath = New System.Windows.Forms.MenuItem
+        Me.Mnu_ManCalib = New System.Windows.Forms.MenuItem
         Me.Mnu_Help = New System.Windows.Forms.MenuItem
         Me.Mnu_Help1 = New System.Windows.Forms.MenuItem
         Me.Mnu_About1 = New System.Windows.Forms.MenuItem
@@ -509,7 +511,7 @@ Partial Public Class Form1
         'Mnu_ScopeType
         '
         Me.Mnu_ScopeType.Index = 4
-        Me.Mnu_ScopeType.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.Mnu_Scope1, Me.Mnu_Scope2, Me.Mnu_Scope3, Me.Mnu_Scope4, Me.MenuItem4, Me.Mnu_AddScope})
+        Me.Mnu_ScopeType.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.Mnu_Scope1, Me.Mnu_Scope2, Me.Mnu_Scope3, Me.Mnu_Scope4, Me.MenuItem4, Me.Mnu_AddScope, Me.Mnu_Reset})
         Me.Mnu_ScopeType.Text = "Sco&pe Type"
         '
         'Mnu_Scope1
@@ -542,6 +544,11 @@ Partial Public Class Form1
         Me.Mnu_AddScope.Index = 5
         Me.Mnu_AddScope.Text = "Add a Scope..."
         '
+        'Mnu_Reset
+        '
+        Me.Mnu_Reset.Index = 6
+        Me.Mnu_Reset.Text = "Reset"
+        '
         'Mnu_GraphProperties
         '
         Me.Mnu_GraphProperties.Index = 5
@@ -551,7 +558,7 @@ Partial Public Class Form1
         'Mnu_Special
         '
         Me.Mnu_Special.Index = 6
-        Me.Mnu_Special.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.Mnu_AdvOps, Me.Mnu_AutoSave, Me.Mnu_AutoScale, Me.Mnu_TabNames, Me.Mnu_GetStats, Me.Mnu_LiveView, Me.Mnu_PerMeas, Me.Mnu_RemoveStats, Me.Mnu_Log, Me.Mnu_WaveMath})
+        Me.Mnu_Special.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.Mnu_AdvOps, Me.Mnu_AutoSave, Me.Mnu_AutoScale, Me.Mnu_TabNames, Me.Mnu_GetStats, Me.Mnu_LiveView, Me.Mnu_PerMeas, Me.Mnu_RemoveStats, Me.Mnu_Log, Me.Mnu_WaveMath, Me.Mnu_ManCalib})
         Me.Mnu_Special.Shortcut = System.Windows.Forms.Shortcut.CtrlF
         Me.Mnu_Special.Text = "Special &Functions"
         '
@@ -649,6 +656,11 @@ Partial Public Class Form1
         Me.Mnu_WaveMath.Index = 9
         Me.Mnu_WaveMath.Shortcut = System.Windows.Forms.Shortcut.F8
         Me.Mnu_WaveMath.Text = "&Wave Math"
+        '
+        'Mnu_ManCalib
+        '
+        Me.Mnu_ManCalib.Index = 10
+        Me.Mnu_ManCalib.Text = "&Manual Calibration"
         '
         'Mnu_Help
         '

@@ -470,7 +470,7 @@ ErrHandler:
         Exit Sub
     End Sub
 
-    Private Sub Mnu_Reset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Mnu_Reset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_Reset.Click
         ' The lock is released only if one is held, before the device is cleared.
         Dim LockMenuDelete As Integer = mytvc.LockState
         If LockMenuDelete > 0 Then

@@ -27,7 +27,7 @@ Partial Public Class Form1
     Private Sub Mnu_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Public Sub Mnu_ManCalib_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub Mnu_ManCalib_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_ManCalib.Click
 
         ' ShowDialog blocks until the calibration form closes. Focus then returns to this form.
         Frm_Calib.ShowDialog()

@@ -106,6 +106,20 @@ Partial Public Class Form1
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        AddHandler Application.Idle, AddressOf ReEnableForms
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a modal dialog gives back the windows it disabled only when it closes, and the
+    ''' program's dialogs hide instead, so once no dialog is showing every window is enabled again.
+    ''' </summary>
+    Private Sub ReEnableForms(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible Then Exit Sub
+        Next
+        For Each f As Form In Application.OpenForms
+            If Not f.Enabled Then f.Enabled = True
+        Next
     End Sub
 
     'Form overrides dispose to clean up the component list.
@@ -113,6 +127,7 @@ Partial Public Class Form1
         ' Managed members are released only when disposing is True, because on the finalizer path
         ' other managed objects may already be gone. The components field stays Nothing if the
         ' designer added no components, hence the check. The Shared fields are not released here.
+        RemoveHandler Application.Idle, AddressOf ReEnableForms
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
