@@ -92,6 +92,8 @@ Public Module Ui
                     f.Hide()
                 End If
             End If
+            ' A dialog the step hid may be shown again before the next tick.
+            If Not f.Visible Then Handled.Remove(f)
         Next
     End Sub
 
@@ -120,6 +122,7 @@ Public Module Ui
 
     Public Sub Handler(ByVal target As Object, ByVal name As String)
         CallPrivate(target, name, target, EventArgs.Empty)
+        Settle()
     End Sub
 
     ''' <summary>
@@ -133,6 +136,11 @@ Public Module Ui
             Catch ex As ArgumentException
             End Try
         End If
+        ' A start is a new process for the program: its shared instrument and state begin anew.
+        ScopeControl.Form1.mytvc = New TVCLib.Tvc()
+        ScopeControl.Form1.ManCalib1 = False : ScopeControl.Form1.ManCalib2 = False : ScopeControl.Form1.SlowDown = False
+        ScopeControl.Form1.XscaleMethod = 0 : ScopeControl.Form1.WfmCmd = 0
+        ScopeControl.Form1.PM.Ready = False : ScopeControl.Form1.PM.Running = False
         Dim main As New ScopeControl.Form1()
         main.Show()
         Settle()
@@ -155,6 +163,20 @@ Public Module Ui
         main.Close()
         Application.DoEvents()
         main.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Runs action on the UI thread once, after the given time, from whatever loop is pumping
+    ''' then (a modal dialog, or a job's own DoEvents loop).
+    ''' </summary>
+    Public Sub Later(ByVal milliseconds As Integer, ByVal action As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = milliseconds}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               t.Dispose()
+                               action()
+                           End Sub
+        t.Start()
     End Sub
 
     Public Function TempDir() As String
