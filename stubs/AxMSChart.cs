@@ -117,11 +117,10 @@ namespace AxMSChart20Lib
         /// </summary>
         public void EditCopy()
         {
-            using (var bmp = new Bitmap(Math.Max(1, Width), Math.Max(1, Height)))
-            {
-                DrawTo(Graphics.FromImage(bmp), new Rectangle(0, 0, bmp.Width, bmp.Height));
-                Clipboard.SetImage(bmp);
-            }
+            // The clipboard keeps the bitmap and hands it on when it is pasted, so it stays undisposed.
+            var bmp = new Bitmap(Math.Max(1, Width), Math.Max(1, Height));
+            using (Graphics g = Graphics.FromImage(bmp)) DrawTo(g, new Rectangle(0, 0, bmp.Width, bmp.Height));
+            Clipboard.SetImage(bmp);
         }
 
         /// <summary>

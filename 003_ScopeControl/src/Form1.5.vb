@@ -413,7 +413,8 @@ ErrHandler:
     Private Sub Mnu_SaveImage_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_SaveImage.Click
         Dim clpbrd As Windows.Forms.IDataObject
         clpbrd = Windows.Forms.Clipboard.GetDataObject
-        clpbrd.SetData(Windows.Forms.DataFormats.EnhancedMetafile)
+        ' Mono gives no data object for an empty clipboard.
+        If clpbrd IsNot Nothing Then clpbrd.SetData(Windows.Forms.DataFormats.EnhancedMetafile)
 
         If Me.Tab1.SelectedTab.Tag = 1 Then Me.Chart1.EditCopy()
         If Me.Tab1.SelectedTab.Tag = 2 Then Me.Chart2.EditCopy()
