@@ -30,4 +30,93 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DecliningTheEulaStoresNothing()
+        Ui.Run(Sub()
+                   DeleteSetting("ScopeComm")
+                   Ui.Expect(Of Frm_EULA)(Sub(f) f.Btn_No.PerformClick())
+                   Dim main As New Form1()
+                   Assert.False(CBool(Ui.CallPrivate(main, "Check4EULA")))
+                   Assert.Equal("False", GetSetting("ScopeComm", "E", "38505", "False"))
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ACodeThatIsNotThisComputersIsRefusedAndDemoModeStays()
+        Ui.Run(Sub()
+                   Dim shownId As String = ""
+                   Ui.Expect(Of Frm_Registration)(Sub(f)
+                                                      shownId = f.Txt_CPID.Text
+                                                      f.Txt_RegID.Text = shownId
+                                                      f.Btn_Yes.PerformClick()
+                                                  End Sub)
+                   Ui.Expect(Of Frm_Registration)(Sub(f)
+                                                      Assert.Equal(shownId, f.Txt_RegID.Text)
+                                                      f.Btn_No.PerformClick()
+                                                  End Sub)
+                   Dim main As Form1 = Ui.Start()
+                   Assert.NotEqual("", shownId)
+                   Assert.Equal({"ScopeComm did not recognize the Registration Code", "ScopeComm will run in Demo Mode."}, Ui.Messages)
+                   Assert.Equal("0000", GetSetting("ScopeComm", "E", "38517", "0000"))
+                   Assert.False(main.Mnu_WaveMath.Enabled)
+                   Ui.Finish(main)
+                   Ui.Messages.Clear()
+                   Ui.Expect(Of Frm_Registration)(Sub(f)
+                                                      f.Txt_RegID.Text = "not a code"
+                                                      f.Btn_Yes.PerformClick()
+                                                  End Sub)
+                   main = Ui.Start()
+                   Assert.Equal({"Error in Registration.  Program will operate in Demo mode."}, Ui.Messages)
+                   Assert.Equal("Contoso ScopeComm: Demo Mode", main.Text)
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsProductVersionAndNotice()
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.Start()
+                   Dim texts As String() = Nothing
+                   Ui.Expect(Of frmAbout)(Sub(f)
+                                              texts = {f.Lbl_Product.Text, f.Lbl_Version.Text, f.Lbl_Notice.Text}
+                                              f.Btn_OK.PerformClick()
+                                          End Sub)
+                   main.Mnu_About1.PerformClick()
+                   Assert.Equal({"ScopeComm", "Version 1.0.0", main.StatusBar1.Panels(1).Text}, texts)
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpWithoutItsFileSaysWhereToPutIt()
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.Start()
+                   main.Mnu_Help1.PerformClick()
+                   Assert.StartsWith("Help is not functioning.  Locate the ScopeComm.hlp file", Ui.Messages.Last())
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitSavesSettingsScopesAndRecentFilesForTheNextStart()
+        Ui.Run(Sub()
+                   Dim dir As String = Ui.TempDir()
+                   Dim main As Form1 = Ui.Start()
+                   main.Mnu_Scope2.PerformClick()
+                   Ui.Files.Enqueue(IO.Path.Combine(dir, "kept.csv"))
+                   main.Mnu_SaveData.PerformClick()
+                   Form1.PM.DeNumData = 42
+                   main.Mnu_Exit.PerformClick()
+                   Ui.Settle()
+                   Assert.True(main.IsDisposed)
+                   Assert.Equal("Thank you for trying the ScopeComm Demo.", Ui.Messages.Last())
+                   main = Ui.Start(fresh:=False)
+                   Assert.Equal(IO.Path.Combine(dir, "kept.csv"), main.Mnu_wv1.Text)
+                   Assert.True(main.Mnu_Scope2.Checked)
+                   Assert.Equal(42, Form1.PM.DeNumData)
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
 End Class

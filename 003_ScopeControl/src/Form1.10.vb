@@ -187,8 +187,8 @@ Partial Public Class Form1
                     Exit For
                 End If
             Next j
-            ' xa is adjusted using the samples at j and j + 1 on either side of the crossing.
-            xa = xa + xa * (amax / 2 - arr(1, j)) / (arr(1, j + 1) - arr(1, j))
+            ' xa is interpolated between the samples at j and j + 1 on either side of the crossing.
+            xa = xa + (arr(0, j + 1) - xa) * (amax / 2 - arr(1, j)) / (arr(1, j + 1) - arr(1, j))
 
             'calculate xb
             For j = maxloc To cols - 1
@@ -197,8 +197,8 @@ Partial Public Class Form1
                     Exit For
                 End If
             Next j
-            ' xb is taken from the last sample above half (j - 1) and the first below it (j).
-            xb = arr(0, j - 1) + arr(0, j - 1) * (amax / 2 - arr(1, j - 1)) / (arr(1, j) - arr(1, j - 1))
+            ' xb is interpolated between the last sample above half (j - 1) and the first below it (j).
+            xb = arr(0, j - 1) + (arr(0, j) - arr(0, j - 1)) * (amax / 2 - arr(1, j - 1)) / (arr(1, j) - arr(1, j - 1))
             FWHMOf = xb - xa
             Exit Function
         End If
