@@ -2,8 +2,8 @@ Imports System.Runtime.InteropServices
 Imports System.Runtime.InteropServices.ComTypes
 
 ''' <summary>
-''' J31, the AxTvc wrapper, and J32, TVCLib's interop: the instrument New Tvc gives, and the event
-''' provider's cookie bookkeeping against a connection point.
+''' J31, the AxTvc wrapper, and J32, TVCLib's interop: the event provider's cookie bookkeeping
+''' against a connection point (New Tvc's instrument serves every scope test).
 ''' </summary>
 Public Class LibraryTests
 
@@ -75,13 +75,5 @@ Public Class LibraryTests
         Assert.Equal({1}, control.Unadvised)
         provider.Dispose()
         Assert.Equal({1, 2}, control.Unadvised)
-    End Sub
-
-    <Fact>
-    Public Sub NewTvcGivesAnInstrumentThatAnswers()
-        Dim scope As TVCLib.Tvc = New TVCLib.Tvc()
-        scope.WriteString("*idn?")
-        Assert.StartsWith("SIMULATED,", scope.ReadString())
-        Assert.Equal("", scope.ReadString())
     End Sub
 End Class
