@@ -229,7 +229,8 @@ namespace TVCLib
 
         /// <summary>
         /// "#4", the four-digit byte count, then one character per 8-bit sample of the transfer
-        /// range: raw = volts / ymult + yoff, clipped to 0..255.
+        /// range: raw = volts / ymult + yoff, clipped to 0..255. The block is binary whatever
+        /// encoding was set; the program sets binary when it initializes the scope.
         /// </summary>
         string Curve(string ch)
         {
