@@ -174,8 +174,10 @@ Public Class DataTests
                    main.Mnu_Graph3.PerformClick()
                    Ui.Files.Enqueue(WaveFile(dir, "late.csv", 1024, 0.00001, 1))
                    main.Mnu_Graph4.PerformClick()
+                   Dim secondOperands As String() = Nothing
                    For Each other In {"short.csv", "late.csv"}
                        Ui.Expect(Of Frm_WaveMath)(Sub(f)
+                                                      secondOperands = f.Lst_Oper2.Items.Cast(Of String).ToArray()
                                                       f.Lst_Oper1.Text = "Channel 1"
                                                       f.Lst_Oper2.Text = other
                                                       f.Opt_Sum.Checked = True
@@ -184,6 +186,8 @@ Public Class DataTests
                        Ui.Handler(main, "Mnu_ImageMath_Click")
                    Next
                    Assert.Equal({"Data Sets do not have the same dimensions.  Operation cannot be performed.", "Data Sets do not have the same time base.  Operation cannot be performed."}, Ui.Messages.Skip(Ui.Messages.Count - 2))
+                   ' At its fourth opening the second operand list still names each graph once.
+                   Assert.Equal(main.Tab1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text), secondOperands)
                    Ui.Finish(main)
                End Sub)
     End Sub
@@ -222,13 +226,16 @@ Public Class DataTests
                    ' Graph 10 is half of graph 1, so graph 1 fitted onto it is graph 10.
                    Assert.StartsWith("Regression fit using y = bx + a. a:= ", main.StatusBar1.Panels(0).Text)
                    Assert.Equal(Arr(main, 10)(1, 300), Arr(main, 8)(1, 300), 3)
+                   Dim secondOperands As String() = Nothing
                    Ui.Expect(Of Frm_AdvWaveOps)(Sub(f)
+                                                    secondOperands = f.Lst_Oper2.Items.Cast(Of String).ToArray()
                                                     f.Opt_FFT.Checked = True
                                                     f.Lst_Oper1.SelectedIndex = 6
                                                     f.Btn_Go.PerformClick()
                                                 End Sub)
                    Ui.Handler(main, "Mnu_AdvOps_Click")
                    Assert.Equal("FFTs can only be applied to volts/time data.", Ui.Messages.Last())
+                   Assert.Equal(main.Tab1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text), secondOperands)
                    Ui.Finish(main)
                End Sub)
     End Sub

@@ -30,16 +30,33 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Declining ends the whole process, so the start runs again in a child run of this test with
+    ''' its own home and settings store; the child writes down the messages it answered as it ends.
+    ''' </summary>
     <Fact>
-    Public Sub DecliningTheEulaStoresNothing()
-        Ui.Run(Sub()
-                   DeleteSetting("ScopeComm")
-                   Ui.Expect(Of Frm_EULA)(Sub(f) f.Btn_No.PerformClick())
-                   Dim main As New Form1()
-                   Assert.False(CBool(Ui.CallPrivate(main, "Check4EULA")))
-                   Assert.Equal("False", GetSetting("ScopeComm", "E", "38505", "False"))
-                   main.Dispose()
-               End Sub)
+    Public Sub DecliningTheEulaEndsWithNoMessageAndStoresNothing()
+        Dim home As String = Environment.GetEnvironmentVariable("SCOPECOMM_DECLINE_HOME")
+        If home IsNot Nothing Then
+            Ui.Run(Sub()
+                       AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() IO.File.WriteAllLines(IO.Path.Combine(home, "messages"), Ui.Messages)
+                       Ui.Expect(Of Frm_EULA)(Sub(f) f.Btn_No.PerformClick())
+                       Ui.Start(fresh:=False)
+                   End Sub)
+            Throw New Exception("The program went on after the EULA was declined.")
+        End If
+        home = Ui.TempDir()
+        Dim child As New Diagnostics.ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -method {2}.{3} -appdomains denied -noshadow",
+            Environment.GetCommandLineArgs()(0), New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath, GetType(StartTests).FullName, NameOf(DecliningTheEulaEndsWithNoMessageAndStoresNothing))) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        child.EnvironmentVariables("HOME") = home
+        child.EnvironmentVariables("SCOPECOMM_DECLINE_HOME") = home
+        Using run As Diagnostics.Process = Diagnostics.Process.Start(child)
+            Dim output As String = run.StandardOutput.ReadToEnd()
+            run.WaitForExit()
+            Assert.True(run.ExitCode = 0, output)
+        End Using
+        Assert.Empty(IO.File.ReadAllLines(IO.Path.Combine(home, "messages")))
+        Assert.DoesNotContain(IO.Directory.GetFileSystemEntries(home, "*", IO.SearchOption.AllDirectories), Function(entry) entry.Substring(home.Length).ToLower().Contains("scopecomm"))
     End Sub
 
     <Fact>

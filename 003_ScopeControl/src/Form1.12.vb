@@ -41,6 +41,7 @@ Partial Public Class Form1
 
         'Gets operand names and populates the appropriate Lists in Wave Math form
         Frm_wavemath.Lst_Oper1.Items.Clear()
+        Frm_wavemath.Lst_Oper2.Items.Clear()
         ' Assumes exactly ten tab pages. Each operand's name is later matched against these
         ' captions.
         For m As Integer = 0 To 9
@@ -216,6 +217,7 @@ NotValid:
 
         'Gets available Operands and populates appropriate boxes in Advanced Operations from
         Frm_AdvWaveOps.Lst_Oper1.Items.Clear()
+        Frm_AdvWaveOps.Lst_Oper2.Items.Clear()
         For m As Integer = 0 To 9
             Dim boxes As String = Tab1.TabPages.Item(m).Text
             Frm_AdvWaveOps.Lst_Oper1.Items.Insert(m, boxes)

@@ -7,7 +7,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saved settings are written back on every close, including when Load ended the program early.
+    ''' Saved settings are written back on every close. When Load ends the program, End skips this.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call SetSettings()
@@ -32,8 +32,7 @@ Partial Public Class Form1
         ' If the EULA is declined, the program exits before any registry, wave or log work is
         ' done.
         If Check4EULA() = False Then
-            Application.Exit()
-            Exit Sub
+            End
         End If
 
         ' Check4Registration returns True only when the stored code already matches this computer.
