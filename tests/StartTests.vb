@@ -46,7 +46,7 @@ Public Class StartTests
             Throw New Exception("The program went on after the EULA was declined.")
         End If
         home = Ui.TempDir()
-        Dim child As New Diagnostics.ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -method {2}.{3} -appdomains denied -noshadow",
+        Dim child As New Diagnostics.ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -method {2}.{3} -appdomains denied",
             Environment.GetCommandLineArgs()(0), New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath, GetType(StartTests).FullName, NameOf(DecliningTheEulaEndsWithNoMessageAndStoresNothing))) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         child.EnvironmentVariables("HOME") = home
         child.EnvironmentVariables("SCOPECOMM_DECLINE_HOME") = home

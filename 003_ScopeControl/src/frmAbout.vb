@@ -6,8 +6,10 @@ Option Explicit On
 Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Lbl_Product.Text = Application.ProductName
-        Lbl_Version.Text = "Version " & Application.ProductVersion
+        ' Read from the program's own file, which is not the entry assembly when another program hosts it.
+        Dim program As FileVersionInfo = FileVersionInfo.GetVersionInfo(Me.GetType().Assembly.Location)
+        Lbl_Product.Text = program.ProductName
+        Lbl_Version.Text = "Version " & program.ProductVersion
     End Sub
 
     Private Sub Btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_OK.Click
