@@ -25,6 +25,9 @@ Public Module Ui
                 UiThread = New Thread(AddressOf Loop_) With {.IsBackground = True}
                 UiThread.SetApartmentState(ApartmentState.STA)
                 UiThread.Start()
+                ' Mono's registry saves a changed key from a timer three seconds later; a run that ends
+                ' while a batch of these is pending can fail as the runtime stops the timer thread.
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Thread.Sleep(3500)
             End If
         End SyncLock
         Dim failure As Exception = Nothing
