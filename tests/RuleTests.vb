@@ -26,7 +26,7 @@ Public Class RuleTests
         ' A real sine's magnitude stands at plus and minus its frequency, zero in the middle.
         Dim peaks = Enumerable.Range(0, 1024).OrderByDescending(Function(i) mag(1, i)).Take(2).OrderBy(Function(i) i)
         Assert.Equal({512 - 32, 512 + 32}, peaks)
-        Assert.Equal(32 / (1023 * 0.000001), mag(0, 512 + 32), 0)
+        Assert.Equal(32 / (1024 * 0.000001), mag(0, 512 + 32), 0)
         Assert.Equal(1024.0, mag(1, 512 + 32), 0)
         Assert.True(mag(1, 512) < 1)
     End Sub

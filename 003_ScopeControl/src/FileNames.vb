@@ -21,8 +21,9 @@ Module FileNames
 				
 			Next i
 			
-			' Keeps the text before the last / or \, so "C:\data\run.txt" gives "C:\data".
-			Return sFileName.Substring(0, i - 1)
+			' Keeps the text before the last / or \, so "C:\data\run.txt" gives "C:\data"; a name
+			' with no separator gives "".
+			Return sFileName.Substring(0, Math.Max(i - 1, 0))
 			
 		End Function
 		
@@ -37,7 +38,9 @@ Module FileNames
 				
 			Next i
 			
-			' Returns the text after the last dot, without the dot, so "run.txt" gives "txt".
+			' Returns the text after the last dot, without the dot, so "run.txt" gives "txt"; a name
+			' with no dot gives "".
+			If i = 0 Then Return ""
 			Return sFileName.Substring(i, Len(sFileName) - i)
 			
 			

@@ -15,8 +15,6 @@ Partial Public Class Form1
             End If
         Next i
         Chart10.ShowLegend = True
-        Chart1.Plot.SeriesCollection(0).LegendText = "test0"
-        Chart1.ShowLegend = True
 
     End Function
 
@@ -67,9 +65,9 @@ Partial Public Class Form1
         rows = UBound(arr, 1)
         cols = UBound(arr, 2)
 
-        ' rows / 2 is the pair count when UBound is twice the number of pairs, so UBound 4 scans
+        ' (rows + 1) \ 2 is the pair count with or without the spare row, so UBound 3 or 4 scans
         ' rows 1 and 3. Column UBound is the spare and is never read.
-        For i = 0 To rows / 2 - 1
+        For i = 0 To (rows + 1) \ 2 - 1
             For j = 0 To cols - 1
                 ' Odd rows hold y values. The comparison is strict, so the first column reaching
                 ' the peak wins. maxloc is only a column index and does not say which pair it came
@@ -89,7 +87,7 @@ Partial Public Class Form1
         Dim rows, cols As Integer
         rows = UBound(arr, 1)
         cols = UBound(arr, 2)
-        For i = 0 To rows / 2 - 1
+        For i = 0 To (rows + 1) \ 2 - 1
             For j = 0 To cols - 1
                 If arr(1 + 2 * i, j) < amin Then
                     amin = arr(1 + 2 * i, j)
@@ -107,7 +105,7 @@ Partial Public Class Form1
         rows = UBound(arr, 1)
         cols = UBound(arr, 2)
 
-        For i = 0 To rows / 2 - 1
+        For i = 0 To (rows + 1) \ 2 - 1
             For j = 0 To cols - 1
                 ' Even rows hold x values, so these two return the extent of the x axis rather
                 ' than of the data.
@@ -126,7 +124,7 @@ Partial Public Class Form1
         Dim rows, cols As Integer
         rows = UBound(arr, 1)
         cols = UBound(arr, 2)
-        For i = 0 To rows / 2 - 1
+        For i = 0 To (rows + 1) \ 2 - 1
             For j = 0 To cols - 1
                 If arr(2 * i, j) < amin Then
                     amin = arr(2 * i, j)
@@ -146,12 +144,12 @@ Partial Public Class Form1
         cols = UBound(arr, 2)
         np = cols
         mean = 0
-        For i = 0 To rows / 2 - 1
+        For i = 0 To (rows + 1) \ 2 - 1
             For j = 0 To cols - 1
                 mean += arr(1 + 2 * i, j)
             Next j
         Next i
-        MeanOf = mean / np
+        MeanOf = mean / (np * ((rows + 1) \ 2))
     End Function
 
     Function FWHMOf(ByRef arr(,) As Single) As Single

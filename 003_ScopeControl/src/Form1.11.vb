@@ -91,12 +91,10 @@ Partial Public Class Form1
             If Demo = True Then MsgBox("Thank you for trying the ScopeComm Demo.", MsgBoxStyle.Information, "ELDENIA ScopeComm.")
 	End Sub
     Private Sub Txt_Command_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Command.TextChanged
-        If Btn_GetChnl3.Text.EndsWith("?") = True Then Btn_SendCommand.Select()
+        If Txt_Command.Text.EndsWith("?") = True Then Btn_SendCommand.Select()
     End Sub
 
     Private Sub Txt_ch3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_ch3.TextChanged
-        ' The caption copies the text box, so a query typed with a trailing "?" also makes this
-        ' caption end in "?", which Txt_Command_TextChanged tests.
         Me.Btn_GetChnl3.Text = "Get " & Me.Txt_ch3.Text
     End Sub
 

@@ -195,8 +195,8 @@ NotValid:
 #Region "Advanced Waveform Operations"
 
     ''' <summary>
-    ''' Runs an FFT, a histogram or a regression on stored waveforms. This handler has no On Error
-    ''' trap, so errors from the calls below are not turned into a message here.
+    ''' Runs an FFT, a histogram or a regression on stored waveforms. Any error below, such as a
+    ''' non-numeric graph number, ends in the generic message.
     ''' </summary>
     Private Sub Mnu_AdvOps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_AdvOps.Click
         Dim array1(,) As Single
@@ -214,6 +214,7 @@ NotValid:
         Dim GrType1, GrType2 As Short
         Dim IsDataset As Boolean = False
         Dim FitResults As String = ""
+        On Error GoTo ErrHandler
 
         'Gets available Operands and populates appropriate boxes in Advanced Operations from
         Frm_AdvWaveOps.Lst_Oper1.Items.Clear()
@@ -334,6 +335,10 @@ BadSize:
 
 BadTime:
         MsgBox("Data Sets do not have the same time base.  Operation cannot be performed.", MsgBoxStyle.Exclamation, "ScopeComm Error")
+        Exit Sub
+
+ErrHandler:
+        MsgBox("Unknown error encountered in Advanced Operations.", MsgBoxStyle.Exclamation, "ScopeComm Error")
         Exit Sub
 
 NotValid:
@@ -571,7 +576,7 @@ ErrHandler:
                 ch3arr = Bin2Array(Source_org, 2, Pts, bit_nr, bin_wid)
 
                 'Scales array
-                ch3arr = ScaleArray(ch3arr, "ch3")
+                ch3arr = ScaleArray(ch3arr, Ch)
                 StatusBar1.Panels.Item(1).Text = "Retrieved Binary data from Channel 3.  Data Scaled. Displaying..."
 
                 'Displays data in graph
@@ -651,7 +656,7 @@ ErrHandler:
                 ch4arr = Bin2Array(Source_org, 2, Pts, bit_nr, bin_wid)
 
                 'Scales array
-                ch4arr = ScaleArray(ch4arr, "ch4")
+                ch4arr = ScaleArray(ch4arr, Ch)
                 StatusBar1.Panels.Item(1).Text = "Retrieved Binary data from Channel 4.  Data Scaled. Displaying..."
 
                 'Displays data in graph

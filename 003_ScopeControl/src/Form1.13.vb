@@ -377,6 +377,7 @@ LL:
             .Chk_CRMs.Checked = PM.DeRMS
             .Chk_PWID.Checked = PM.DePWid
             .Chk_NWID.Checked = PM.DeNWid
+            .Chk_Beep.Checked = PM.DeBeep
 
             .Txt_StatsFile.Text = PM.DeStatsfile
             .Txt_WaveFIle.Text = PM.DeWavefile

@@ -57,6 +57,8 @@ Partial Public Class Form1
         If PM.DeChnl3 Then
             If CheckChCode(chnl3) = False Then
                 MsgBox("Channel Code does not appear to be correct.", MsgBoxStyle.Exclamation, "User Error")
+                If PM.DeChnl1 Then fs1.Close()
+                If PM.DeChnl2 Then fs2.Close()
                 Exit Sub
             End If
             fs3 = New StreamWriter(rp & "/" & tim & "-" & chnl3 & "." & ch)
@@ -68,6 +70,9 @@ Partial Public Class Form1
         If PM.DeChnl4 Then
             If CheckChCode(chnl4) = False Then
                 MsgBox("Channel Code does not appear to be correct.", MsgBoxStyle.Exclamation, "User Error")
+                If PM.DeChnl1 Then fs1.Close()
+                If PM.DeChnl2 Then fs2.Close()
+                If PM.DeChnl3 Then fs3.Close()
                 Exit Sub
             End If
             fs4 = New StreamWriter(rp & "/" & tim & "-" & chnl4 & "." & ch)
@@ -90,37 +95,37 @@ Partial Public Class Form1
             System.Windows.Forms.Application.DoEvents()
             If PM.DeBeep Then Beep()
             ' The index is written before count is incremented, so the first data row is index 0.
-            If PM.DeChnl1 Then fs1.WriteLine(GetPMLine("ch1", count, s, ""))
-            If PM.DeChnl2 Then fs2.WriteLine(GetPMLine("ch2", count, s, ""))
-            If PM.DeChnl3 Then fs3.WriteLine(GetPMLine(chnl3, count, s, ""))
-            If PM.DeChnl4 Then fs4.WriteLine(GetPMLine(chnl4, count, s, ""))
+            If PM.DeChnl1 Then fs1.WriteLine(GetPMLine("ch1", count, s, wavetim & "-ch1-" & Format(count, "0000") & "." & waveext))
+            If PM.DeChnl2 Then fs2.WriteLine(GetPMLine("ch2", count, s, wavetim & "-ch2-" & Format(count, "0000") & "." & waveext))
+            If PM.DeChnl3 Then fs3.WriteLine(GetPMLine(chnl3, count, s, wavetim & "-" & chnl3 & "-" & Format(count, "0000") & "." & waveext))
+            If PM.DeChnl4 Then fs4.WriteLine(GetPMLine(chnl4, count, s, wavetim & "-" & chnl4 & "-" & Format(count, "0000") & "." & waveext))
             'Update StatusBar1.Panels(1) to show saving waveforms
             If PM.DeSavewave Then
                 If PM.DeChnl1 Then
                     ' PerformClick raises the Click handler synchronously, so ch1arr holds
                     ' whatever that handler left before it is saved below.
                     Btn_GetChn1.PerformClick()
-                    ' There is no sample index in this name, so every sample overwrites the same
-                    ' waveform file for each channel.
-                    fname = wavefile & "/" & wavetim & "-ch1." & waveext
+                    ' The sample index, padded to four digits as in RunPeriodMeas, gives each sample
+                    ' its own waveform file.
+                    fname = wavefile & "/" & wavetim & "-ch1-" & Format(count, "0000") & "." & waveext
                     time = PlotIO.File.SaveWFM(ch1arr, fname, ",", 0)
                     StatusBar1.Panels(1).Text = "Saved Channel 1 Waveform to " & fname
                 End If
                 If PM.DeChnl2 Then
                     Btn_GetChnl2.PerformClick()
-                    fname = wavefile & "/" & wavetim & "-ch2." & waveext
+                    fname = wavefile & "/" & wavetim & "-ch2-" & Format(count, "0000") & "." & waveext
                     time = PlotIO.File.SaveWFM(ch2arr, fname, ",", 0)
                     StatusBar1.Panels(1).Text = "Saved Channel 2 Waveform to " & fname
                 End If
                 If PM.DeChnl3 Then
                     Btn_GetChnl3.PerformClick()
-                    fname = wavefile & "/" & wavetim & "-" & chnl3 & "." & waveext
+                    fname = wavefile & "/" & wavetim & "-" & chnl3 & "-" & Format(count, "0000") & "." & waveext
                     time = PlotIO.File.SaveWFM(ch3arr, fname, ",", 0)
                     StatusBar1.Panels(1).Text = "Saved " & chnl3 & " Waveform to " & fname
                 End If
                 If PM.DeChnl4 Then
                     Btn_GetChnl4.PerformClick()
-                    fname = wavefile & "/" & wavetim & "-" & chnl4 & "." & waveext
+                    fname = wavefile & "/" & wavetim & "-" & chnl4 & "-" & Format(count, "0000") & "." & waveext
                     time = PlotIO.File.SaveWFM(ch4arr, fname, ",", 0)
                     StatusBar1.Panels(1).Text = "Saved " & chnl4 & " Waveform to " & fname
                 End If
@@ -134,7 +139,7 @@ Partial Public Class Form1
             ' Subtracting the time spent measuring keeps the period start to start. For example, a
             ' 5 s period with 1.2 s of work pauses 3.8 s. If the work took longer than the period,
             ' the pause is skipped.
-            elapsed = Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - e
+            elapsed = (Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - e + 86400) Mod 86400
             Pause(PM.DeTimePeriod - elapsed)
         Loop
 endloop:
@@ -244,10 +249,10 @@ endloop:
             If PM.DeBeep Then Beep()
             ' Text for each channel builds up in memory for the whole run. It is only written out
             ' by SavePeriodMeas.
-            If PM.DeChnl1 Then current &= GetPMLine("ch1", count, s, "") & vbCrLf
-            If PM.DeChnl2 Then currentch2 &= GetPMLine("ch2", count, s, "") & vbCrLf
-            If PM.DeChnl3 Then currentch3 &= GetPMLine(chnl3, count, s, "") & vbCrLf
-            If PM.DeChnl4 Then currentch4 &= GetPMLine(chnl4, count, s, "") & vbCrLf
+            If PM.DeChnl1 Then current &= GetPMLine("ch1", count, s, wavetim & "-ch1-" & count3 & "." & waveext) & vbCrLf
+            If PM.DeChnl2 Then currentch2 &= GetPMLine("ch2", count, s, wavetim & "-ch2-" & count3 & "." & waveext) & vbCrLf
+            If PM.DeChnl3 Then currentch3 &= GetPMLine(chnl3, count, s, wavetim & "-" & chnl3 & "-" & count3 & "." & waveext) & vbCrLf
+            If PM.DeChnl4 Then currentch4 &= GetPMLine(chnl4, count, s, wavetim & "-" & chnl4 & "-" & count3 & "." & waveext) & vbCrLf
             'Update StatusBar1.Panels(1) to show saving waveforms
             If PM.DeSavewave Then
                 If PM.DeChnl1 Then
@@ -289,7 +294,7 @@ endloop:
             End If
             StatusBar1.Panels(0).Text = "ScopeComm has recorded " & count & " out of " & PM.DeNumData & " measurements."
             If count = PM.DeNumData Then Exit Do
-            elapsed = Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - e
+            elapsed = (Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - e + 86400) Mod 86400
             Pause(PM.DeTimePeriod - elapsed)
         Loop
 ' Runs after the last sample, or after an error, and writes the full text once more with the
@@ -331,8 +336,9 @@ endloop:
         ch = chnl
         Reply = ""
 
-        ' Elapsed seconds since starttime. Str puts a leading space before positive numbers.
-        line = line & Str(Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - starttime) & ", "
+        ' Elapsed seconds since starttime, taken past midnight when the clock has wrapped. Str puts
+        ' a leading space before positive numbers.
+        line = line & Str((Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - starttime + 86400) Mod 86400) & ", "
         If PM.DeSavewave Then line &= wfile & ", "
         ' Asks which source the immediate measurement uses, so the source is only changed when it
         ' differs.
@@ -406,8 +412,9 @@ endloop:
         Return ret
     End Function
     ''' <summary>
-    ''' Moves the channel's vertical position using its mean. The result is mean divided by volts
-    ''' per division. For example, a 0.5 V mean at 0.2 V/div sends position 2.5.
+    ''' Moves the channel's vertical position against its mean, to recentre the trace. The result is
+    ''' minus the mean divided by volts per division. For example, a 0.5 V mean at 0.2 V/div sends
+    ''' position -2.5.
     ''' </summary>
     Private Sub CheckForClipMean(ByRef chan As String)
         mytvc.WriteString("MEASU:IMM:TYPE MEAN")
@@ -427,7 +434,7 @@ endloop:
         ' A zero scale would make the division below meaningless, so nothing is changed.
         If scalch1 = 0 Then Exit Sub
 
-        newscale = av / scalch1
+        newscale = -av / scalch1
         mytvc.WriteString(chan & ":Pos " & newscale.ToString("E"))
     End Sub
     ''' <summary>
@@ -485,8 +492,8 @@ endloop:
         Dim sec As Single
         sec = Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000
         ' The clock is read as seconds since midnight each time around, so the wait ends as soon
-        ' as the current time passes sec + pausetime.
-        Do While Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 < sec + pausetime
+        ' as the time since sec, taken past midnight when the clock has wrapped, reaches pausetime.
+        Do While (Date.Now.Hour * 3600 + Date.Now.Minute * 60 + Date.Now.Second + Date.Now.Millisecond / 1000 - sec + 86400) Mod 86400 < pausetime
             System.Windows.Forms.Application.DoEvents()
         Loop
     End Sub

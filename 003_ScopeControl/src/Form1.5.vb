@@ -502,7 +502,8 @@ ErrHandler:
                 .Filter = "Text (*.txt)|*.txt"
                 .Title = "Enter Root Name and Directory"
                 .FileName = "RootName"
-                .ShowDialog()
+                ' A cancelled dialog leaves autosave off.
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 Me.Focus()
             End With
             ' gc goes back to 0 only when the root changes. Choosing the same root again keeps the

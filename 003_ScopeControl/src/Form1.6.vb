@@ -187,7 +187,6 @@ Partial Public Class Form1
         ' Only a reply other than "bin" switches the encoding.
         If encd.ToLower <> "bin" Then 'Binary is best option for speed
             mytvc.WriteString("wfmpre:encdg bin")
-            encd = mytvc.ReadString
 
             mytvc.WriteString("wfmpre:encdg?")
             encd = mytvc.ReadString
@@ -308,6 +307,8 @@ Handler:
         ' Spreads the span over 8 vertical divisions with a 5% margin. Example: a 4 V span gives
         ' 0.95 * 4 / 8 = 0.475 V per division.
         Dim myscale As Single = 0.95 * thediff / 8
+        ' A flat trace has no span to spread, so the channel is left as it is.
+        If myscale = 0 Then Exit Function
 
         ' The position is sent in divisions, not volts. Example: -1 V / 0.475 gives about -2.105
         ' divisions.
@@ -365,15 +366,15 @@ Handler:
         ' graphed data uses the new settings.
         If Autosized Then AutoSizeChannel("ch1", byts, nrpts, bitnum)
 
-        ' When SlowDown is set no new trace is read. The array from the previous download then
-        ' goes through scaling again.
+        ' When SlowDown is set no new trace is read. The array from the previous download, already
+        ' scaled, is then graphed again as it is.
         If Not SlowDown Then ch1arr = Bin2Array(tempstr, 2, nrpts, bitnum, byts)
 
         ' Exactly one of the two scalings runs. ManCalib1 selects the guided user calibration
         ' instead of ScaleArray.
-        If Not ManCalib1 Then ch1arr = ScaleArray(ch1arr, "ch1")
+        If Not SlowDown And Not ManCalib1 Then ch1arr = ScaleArray(ch1arr, "ch1")
 
-        If ManCalib1 Then ch1arr = ManScaleArray(ch1arr, "1")
+        If Not SlowDown And ManCalib1 Then ch1arr = ManScaleArray(ch1arr, "1")
 
         Cursor.Current = Cursors.Default
         StatusBar1.Panels.Item(1).Text = _
@@ -433,9 +434,9 @@ Handler:
 
         If Not SlowDown Then ch2arr = Bin2Array(tempstr, 2, nrpts, bitnum, byts)
         ' As for channel 1, only one of the two scalings runs. Here ManCalib2 controls the choice.
-        If Not ManCalib2 Then ch2arr = ScaleArray(ch2arr, "ch2")
+        If Not SlowDown And Not ManCalib2 Then ch2arr = ScaleArray(ch2arr, "ch2")
 
-        If ManCalib2 Then ch2arr = ManScaleArray(ch2arr, "2")
+        If Not SlowDown And ManCalib2 Then ch2arr = ManScaleArray(ch2arr, "2")
 
         Cursor.Current = Cursors.Default
         StatusBar1.Panels.Item(1).Text = _
@@ -497,7 +498,7 @@ Handler:
         If Not SlowDown Then ch3arr = Bin2Array(tempstr, 2, nrpts, bitnum, byts)
         ' Codes taken from the text box always get the standard scaling. There is no guided
         ' calibration for them.
-        ch3arr = ScaleArray(ch3arr, chcode)
+        If Not SlowDown Then ch3arr = ScaleArray(ch3arr, chcode)
 
         Cursor.Current = Cursors.Default
         StatusBar1.Panels.Item(1).Text = _
@@ -558,7 +559,7 @@ Handler:
         Cursor.Current = Cursors.WaitCursor
         If Autosized Then AutoSizeChannel(chcode, byts, nrpts, bitnum)
         If Not SlowDown Then ch4arr = Bin2Array(tempstr, 2, nrpts, bitnum, byts)
-        ch4arr = ScaleArray(ch4arr, chcode)
+        If Not SlowDown Then ch4arr = ScaleArray(ch4arr, chcode)
 
         StatusBar1.Panels.Item(1).Text = _
             "Retrieved Binary data from " & chcode & ".  Data Scaled. Displaying..."

@@ -230,7 +230,7 @@ Err_ManScaleArray:
         ' Samples start after the buffs header characters plus one more.
         buff = buffs + 1
 
-        If Len(text) < (ys + buffs) Then GoTo err_outofdata
+        If Len(text) <= (ys + buffs) Then GoTo err_outofdata
         ' Only 8-bit data is decoded; any other bitd returns the (xs, ys) array of zeros.
         If bitd = 8 Then
             For i = 0 To ys - 1
@@ -274,7 +274,7 @@ err_outofdata:
 
         Dim mychx(,) As Single
         Dim i, j As Integer
-        Dim delta As Integer = 5
+        Dim delta As Integer = 6
         Dim udp As String
         Dim buff As Integer
         Dim bytesPerNr, crlfcnt As Integer
@@ -287,9 +287,9 @@ err_outofdata:
         buff = 1 + buffs
         ReDim mychx(xs, ys)
 
-        ' Each field is taken as at most delta (5) characters; with no delimiter in that span, 5
-        ' characters are read and the next one is skipped. With buffs 0, "#12,-3,40" gives 12, -3,
-        ' 40.
+        ' Each field is taken as at most delta (6) characters, enough for a 16-bit value such as
+        ' -32768; with no delimiter in that span, 6 characters are read and the next one is
+        ' skipped. With buffs 0, "#12,-3,40" gives 12, -3, 40.
         For i = 0 To ys - 1
             For j = 0 To delta - 1
                 udp = ""
@@ -384,8 +384,8 @@ Err_Text2Array:
             xx = 15
         End If
 
-        ' A field is found only if a semicolon follows it: "1;8;BIN;" with bit_nr stops at the
-        ' second semicolon and returns "8".
+        ' A field ends at the semicolon that follows it: "1;8;BIN;" with bit_nr stops at the
+        ' second semicolon and returns "8". The last field ends at the end of the text.
         For i = 0 To Len(text) - 1
             udp = text.Substring(i, 1)
             If udp = ";" Then
@@ -394,6 +394,7 @@ Err_Text2Array:
             End If
         Next
         ' With no earlier semicolon, hopback ends at -1 and the first field is returned.
+        udp = ";"
         For hopback = i - 1 To 0 Step -1
             If udp = text.Substring(hopback, 1) Then
                 Exit For

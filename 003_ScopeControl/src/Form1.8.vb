@@ -88,10 +88,10 @@ Partial Public Class Form1
                 xfac = 1000000
 
             End If
-            ' N / 2 is floating division, rounded to Integer for the loop limit. Example: N = 5
-            ' gives 1.5, rounded to 2, so m runs 0 to 2 and covers rows 0 to 5. Only the even (x)
-            ' row of each pair is scaled. Column M1 is never copied and stays zero in gsarray.
-            For m = 0 To (N / 2) - 1
+            ' (N + 1) \ 2 is the pair count with or without a spare row. Example: N = 5 gives 3,
+            ' so m runs 0 to 2 and covers rows 0 to 5. Only the even (x) row of each pair is scaled.
+            ' Column M1 is never copied and stays zero in gsarray.
+            For m = 0 To (N + 1) \ 2 - 1
                 For i = 0 To M1 - 1
 
                     gsarray(2 * m, i) = arr(2 * m, i) * xfac
@@ -124,7 +124,7 @@ Partial Public Class Form1
                 xfac = 1000000
             End If
 
-            For m = 0 To (N / 2) - 1
+            For m = 0 To (N + 1) \ 2 - 1
                 For i = 0 To M1 - 1
 
                     gsarray(2 * m, i) = arr(2 * m, i) * xfac
@@ -158,7 +158,7 @@ Partial Public Class Form1
 
             End If
 
-            For m = 0 To (N / 2) - 1
+            For m = 0 To (N + 1) \ 2 - 1
                 For i = 0 To M1 - 1
 
                     gsarray(2 * m, i) = arr(2 * m, i) * xfac

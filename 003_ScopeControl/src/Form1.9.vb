@@ -45,9 +45,10 @@ Partial Public Class Form1
     Dim amprange As Single = yrange - m
     Dim scalef As Single = 1.0
 
-    ' Adding keeps the names already set for this tab and writes this one at index rowMax / 2.
+    ' Adding keeps the names already set for this tab and writes this one at the index of the
+    ' last pair, (rowMax - 1) \ 2.
     If (add) Then
-      DataName(tabno, rowMax / 2) = tabname
+      DataName(tabno, (rowMax - 1) \ 2) = tabname
     End If
     'name the traces
     If add = False Then
@@ -73,7 +74,7 @@ Partial Public Class Form1
       ' Only the x rows are multiplied, so the x-axis limits below must use the same scalef.
       ' Amplitude rows are copied unchanged, which keeps the y-axis limits from MaxOf and MinOf
       ' valid.
-      For j = 0 To rowMax / 2 - 1
+      For j = 0 To (rowMax + 1) \ 2 - 1
         For i = 0 To colMax - 1
           chrtarr(2 * j, i) = arr(2 * j, i) * scalef
           chrtarr(2 * j + 1, i) = arr(2 * j + 1, i)
@@ -91,7 +92,7 @@ Partial Public Class Form1
         tbxOut = "Amplitude Bins (microvolts)"
         scalef = 1000000
       End If
-      For j = 0 To rowMax / 2 - 1
+      For j = 0 To (rowMax + 1) \ 2 - 1
         For i = 0 To colMax - 1
           chrtarr(2 * j, i) = arr(2 * j, i) * scalef
           chrtarr(2 * j + 1, i) = arr(2 * j + 1, i)
@@ -111,7 +112,7 @@ Partial Public Class Form1
         tbxOut = "Frequency (MHz)"
         scalef = 0.000001
       End If
-      For j = 0 To rowMax / 2 - 1
+      For j = 0 To (rowMax + 1) \ 2 - 1
         For i = 0 To colMax - 1
           chrtarr(2 * j, i) = arr(2 * j, i) * scalef
           chrtarr(2 * j + 1, i) = arr(2 * j + 1, i)

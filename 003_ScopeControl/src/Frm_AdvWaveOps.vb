@@ -51,8 +51,11 @@ Public Class Frm_AdvWaveOps
     End Sub
 
     Private Sub Frm_AdvWaveOps_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Cancelling the close keeps this instance and its controls alive for reuse.
+        ' Cancelling the close keeps this instance and its controls alive for reuse; closing from
+        ' the title bar, while the form still shows, is a cancel; a button that hid it first keeps
+        ' its Tag.
         e.Cancel = True
+        If Me.Visible Then Me.Tag = 0
         Me.Hide()
     End Sub
 

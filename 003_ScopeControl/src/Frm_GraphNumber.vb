@@ -19,10 +19,12 @@ Public Class Frm_GraphNumber
     End Sub
 
 	''' <summary>
-	''' Tag is not set here, so its previous value stays.
+	''' Closing from the title bar, while the form still shows, is a cancel; a button that hid it
+	''' first keeps its Tag.
 	''' </summary>
 	Private Sub Frm_GraphNumber_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         e.Cancel = True
+        If Me.Visible Then Me.Tag = 0
         Me.Hide()
     End Sub
 

@@ -24,8 +24,10 @@ Public Class Frm_TabName
     End Sub
 
     Private Sub Frm_TabName_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Cancel the close and only hide, so the form stays reusable.
+        ' Cancel the close and only hide, so the form stays reusable. Closing from the title bar,
+        ' while the form still shows, is a cancel; a button that hid it first keeps its Tag.
         e.Cancel = True
+        If Me.Visible Then Me.Tag = 0
         Me.Hide()
     End Sub
 

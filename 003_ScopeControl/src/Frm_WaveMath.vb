@@ -13,8 +13,10 @@ Public Class Frm_WaveMath
     End Sub
     Private Sub Frm_WaveMath_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Cancelling the close keeps the form and its entries alive for reuse; closing from the
-        ' title bar leaves Tag as it was.
+        ' title bar, while the form still shows, is a cancel; a button that hid it first keeps its
+        ' Tag.
         e.Cancel = True
+        If Me.Visible Then Me.Tag = 0
         Me.Hide()
     End Sub
     Private Sub Opt_Sum_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_Sum.CheckedChanged

@@ -90,8 +90,9 @@ Module WaveMath
                     tarr(1, j) = 0
                 End If
                 'Increment the correct bin location
-                binLoc = Math.Round(tarr(1, j))
-                ' Only row 1 is binned; binLoc is already a whole number from 0 to 255.
+                binLoc = Math.Floor(tarr(1, j))
+                ' Only row 1 is binned; binLoc is a whole number from 0 to 255, so each bin holds the
+                ' values from its lower edge up to the next edge.
                 rarr(1, binLoc) = rarr(1, binLoc) + 1
             Next
 
@@ -185,9 +186,9 @@ ErrHandler:
                 tarr(1, i) = Slope * targ(1, i) + b
             Next i
 
-            ' sumy2 is a sum of squares, so it is 0 only when every targ Y is 0; targ is then
+            ' The denominator sumy2 - N * mean^2 is 0 when every targ Y is the same; targ is then
             ' returned unchanged.
-            If sumy2 > 0 Then
+            If sumy2 - N * sumy * sumy > 0 Then
                 RegressFit = tarr
             Else
                 RegressFit = targ
@@ -347,9 +348,9 @@ ErrHandlerDimArray:
             Next i
             cVal = DoFFT(numb, cVal, False)
 
-            ' dFreq is the reciprocal of the X span of the first numb samples; e.g. 512 samples
-            ' spaced 1e-6 apart span 5.11e-4, giving about 1957.
-            dFreq = 1 / (arr(0, numb - 1) - arr(0, 0))
+            ' dFreq is the reciprocal of numb sample spacings; e.g. 512 samples spaced 1e-6 apart
+            ' give 1 / 5.12e-4, about 1953.
+            dFreq = 1 / (numb * (arr(0, 1) - arr(0, 0)))
 
             For i = 0 To numb - 1
                 ' The frequency axis runs from -numb/2 * dFreq to (numb/2 - 1) * dFreq, matching
@@ -522,7 +523,7 @@ ErrHandlerDimArray:
         End Function
 
 
-        Public Shared Sub FFT(ByVal NumSamples As Integer, ByVal cIn() As Form1.COMPLEX, ByVal cOut() As Form1.COMPLEX, Optional ByVal bReverse As Boolean = False)
+        Public Shared Sub FFT(ByVal NumSamples As Integer, ByVal cIn() As Form1.COMPLEX, ByRef cOut() As Form1.COMPLEX, Optional ByVal bReverse As Boolean = False)
             ' DoFFT calls next nested loop
             cOut = DoFFT(NumSamples, cIn, bReverse)
         End Sub
@@ -532,7 +533,7 @@ ErrHandlerDimArray:
             Dim cTemp() As Form1.COMPLEX
             ReDim cTemp(UBound(cIn))
             cTemp = DoFFT(NumSamples, cIn, bReverse)
-            cTemp = cIn
+            Array.Copy(cTemp, cIn, NumSamples)
         End Sub
 
         ''' <summary>
@@ -1043,7 +1044,7 @@ ErrorHandler:
                 End If
             Next
 
-            If i <> 0 Then
+            If i >= 0 Then
                 ' Linear interpolation between samples i and i + 1: e.g. values 2 and 6 around a
                 ' half of 5 give halfNeg = i + 0.75. The width is in sample indices, not X units.
                 halfNeg = halfNeg + (half - arr(halfNeg, 1)) / (arr(halfNeg + 1, 1) - arr(halfNeg, 1))
@@ -1055,7 +1056,7 @@ ErrorHandler:
                     End If
                 Next
 
-                If i <> Nx - 1 Then
+                If i <> Nx Then
                     halfPos = halfPos - 1 + (half - arr(halfPos - 1, 1)) / (arr(halfPos, 1) - arr(halfPos - 1, 1))
                     FWHMOf = halfPos - halfNeg
                     Exit Function
