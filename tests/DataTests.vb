@@ -138,6 +138,13 @@ Public Class DataTests
                    Assert.InRange(Double.Parse(lines(4).Substring(8)), 0.0001, 0.01)
                    main.Mnu_RemoveStats.PerformClick()
                    Assert.False(main.RichTextBox10.Visible)
+                   ' Graph 1 added to graph 6, the same wave: the mean of both pairs is graph 1's.
+                   main.Tab1.SelectedIndex = 0
+                   Ui.Handler(main, "Mnu_Add6_Click")
+                   main.Tab1.SelectedIndex = 5
+                   main.Mnu_PopStats.PerformClick()
+                   Dim mean = main.RichTextBox6.Text.Split(ChrW(13), ChrW(10)).Single(Function(l) l.StartsWith("Mean"))
+                   Assert.Equal(Enumerable.Range(0, 1024).Average(Function(i) Arr(main, 1)(1, i)), Double.Parse(mean.Substring(4)), 3)
                    Ui.Finish(main)
                End Sub)
     End Sub
@@ -161,6 +168,14 @@ Public Class DataTests
                    Assert.Equal(2 * Arr(main, 1)(1, 300), Arr(main, 5)(1, 300), 4)
                    Assert.Equal("Ch1-G9", main.Tab1.TabPages(4).Text)
                    Assert.Contains("Subtracted waveform Graph9 from Channel 1 to produce Ch1-G9", Form1.Frm_Log.Txt_Log.Text)
+                   ' Closed from the title bar, the dialog does nothing.
+                   Dim seventh As String = main.Tab1.TabPages(6).Text
+                   Ui.Expect(Of Frm_WaveMath)(Sub(f)
+                                                  f.Txt_GN.Text = "7"
+                                                  f.Close()
+                                              End Sub)
+                   Ui.Handler(main, "Mnu_ImageMath_Click")
+                   Assert.Equal(seventh, main.Tab1.TabPages(6).Text)
                    Ui.Expect(Of Frm_WaveMath)(Sub(f)
                                                   f.Lst_Oper1.SelectedIndex = 9
                                                   f.Lst_Oper2.Text = "3"
@@ -236,6 +251,37 @@ Public Class DataTests
                    Ui.Handler(main, "Mnu_AdvOps_Click")
                    Assert.Equal("FFTs can only be applied to volts/time data.", Ui.Messages.Last())
                    Assert.Equal(main.Tab1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text), secondOperands)
+                   Ui.Expect(Of Frm_AdvWaveOps)(Sub(f)
+                                                    f.Lst_Oper1.SelectedIndex = 0
+                                                    f.Txt_GN.Text = "six"
+                                                    f.Btn_Go.PerformClick()
+                                                End Sub)
+                   Ui.Handler(main, "Mnu_AdvOps_Click")
+                   Assert.Equal("Unknown error encountered in Advanced Operations.", Ui.Messages.Last())
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("volts")>
+    <InlineData("hist")>
+    <InlineData("fft")>
+    Public Sub BothGraphRoutinesPlotEveryPairOfAFourRowArray(ByVal axis As String)
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.Start()
+                   ' Two traces with no spare row: rows 0 to 3.
+                   Dim pairs(3, 10) As Single
+                   For i As Integer = 0 To 9
+                       pairs(0, i) = i : pairs(1, i) = 1 : pairs(2, i) = i : pairs(3, i) = 2
+                   Next
+                   main.GraphData(pairs, 5, "pairs", axis)
+                   Assert.Equal(2.0F, Plotted(main.Chart5)(3, 4))
+                   main.NewGraphData(pairs, 6, "second", axis, True)
+                   Assert.Equal(2.0F, Plotted(main.Chart6)(3, 4))
+                   Assert.Equal("second", CType(Ui.Field(main, "DataName"), String(,))(6, 1))
+                   ' The legend is shown on graph 10 and chart one is left as it was.
+                   Ui.CallPrivate(main, "ShowLegend", 6)
+                   Assert.False(main.Chart1.ShowLegend)
                    Ui.Finish(main)
                End Sub)
     End Sub

@@ -1,8 +1,9 @@
 Imports ScopeControl
 
 ''' <summary>
-''' The rules the analysis jobs rest on, on input with known results: WaveMath's FFT, histogram
-''' and regression, Form1's statistics and CombineArray, and the file name helpers.
+''' The rules the analysis jobs rest on, on input with known results: WaveMath's FFT, histogram,
+''' regression and half width, Form1's statistics, CombineArray and text parsing, and the file
+''' name helpers.
 ''' </summary>
 Public Class RuleTests
 
@@ -101,5 +102,50 @@ Public Class RuleTests
         Assert.Equal("/data/runs/run", FileNames.TakeOff.FileExten("/data/runs/run.v2.csv"))
         Assert.Equal("run.v2.csv", FileNames.TakeOff.PathName("/data/runs/run.v2.csv"))
         Assert.Equal("run.csv", FileNames.TakeOff.PathName("C:\data\run.csv"))
+        Assert.Equal("", FileNames.GiveMe.PathName("run.csv"))
+        Assert.Equal("", FileNames.GiveMe.FileExten("run"))
+    End Sub
+
+    <Fact>
+    Public Sub FftFillsTheCallersOutputAndTransformsInPlace()
+        ' A constant 2 over 8 samples: the forward transform holds 2 * 8 in bin 0 and 0 elsewhere.
+        Dim input(7) As Form1.COMPLEX
+        For i As Integer = 0 To 7
+            input(i).r = 2
+        Next
+        Dim output() As Form1.COMPLEX = Nothing
+        WaveMath.Fourier.FFT(8, input, output)
+        Assert.Equal(16.0, output(0).r, 6)
+        WaveMath.Fourier.FFT_InPlace(8, input)
+        Assert.Equal(16.0, input(0).r, 6)
+        Assert.Equal(0.0, input(1).r, 6)
+    End Sub
+
+    <Fact>
+    Public Sub WaveStatsHalfWidthTakesCrossingsAtBothEndsAndNoneWhereThereIsNone()
+        ' WaveStats keeps a trace in column 1, one row a sample, with a spare row.
+        Dim peak = Function(ys As Single()) As Single(,)
+                       Dim arr(ys.Length, 1) As Single
+                       For i As Integer = 0 To ys.Length - 1
+                           arr(i, 1) = ys(i)
+                       Next
+                       Return arr
+                   End Function
+        ' Half height 5: crossings at 1.75 and 4.25 in sample indices.
+        Assert.Equal(2.5F, WaveMath.WaveStats.FWHMOf(peak({0, 2, 6, 10, 6, 2})), 4)
+        ' Crossings at 0.75 and 3.25.
+        Assert.Equal(2.5F, WaveMath.WaveStats.FWHMOf(peak({2, 6, 10, 6, 2, 0})), 4)
+        ' The left side never drops below half height.
+        Assert.Equal(0.0F, WaveMath.WaveStats.FWHMOf(peak({6, 8, 10, 8, 4, 0})))
+    End Sub
+
+    <Fact>
+    Public Sub Text2ArrayReadsSixCharacterValues()
+        Ui.Run(Sub()
+                   Dim main As New Form1()
+                   Dim arr = main.Text2Array("#-32768,12,-5", 2, 3, 16, 0, ",")
+                   Assert.Equal({-32768.0F, 12.0F, -5.0F}, {arr(1, 0), arr(1, 1), arr(1, 2)})
+                   main.Dispose()
+               End Sub)
     End Sub
 End Class

@@ -194,6 +194,11 @@ Public Class ScopeTests
                    Dim dir As String = Ui.TempDir()
                    Dim main As Form1 = Started(1)
                    Assert.False(main.Mnu_AutoSave.Enabled)
+                   ' A cancelled root name dialog leaves autosave off.
+                   Ui.Handler(main, "Mnu_AutoSave_Click")
+                   Assert.False(main.Mnu_AutoSave.Checked)
+                   ' Lets the dialog answerer see the reused dialog closed before it shows again.
+                   Threading.Thread.Sleep(100) : Ui.Settle()
                    Ui.Files.Enqueue(IO.Path.Combine(dir, "Run.txt"))
                    Ui.Handler(main, "Mnu_AutoSave_Click")
                    Assert.Equal("Autosave is on.", main.StatusBar1.Panels(0).Text)
@@ -227,11 +232,29 @@ Public Class ScopeTests
     End Sub
 
     <Fact>
+    Public Sub LiveViewsThreeAndFourScaleByTheWatchedChannel()
+        Ui.Run(Sub()
+                   Dim main As Form1 = Started(2)
+                   main.Txt_ch3.Text = "ch4"
+                   main.Txt_Ch4.Text = "ch1"
+                   Ui.Later(500, Sub() main.Mnu_CancelLiveView.PerformClick())
+                   Ui.Handler(main, "Mnu_Ch3LV_Click")
+                   Ui.Later(500, Sub() main.Mnu_CancelLiveView.PerformClick())
+                   Ui.Handler(main, "Mnu_Ch4LV_Click")
+                   ' Scope 2 asks each channel's own ymult: ch4's sine of 0.3 V, ch1's of 1 V.
+                   Assert.Equal(0.3F, Row(Plotted(main.Chart3), 1).Max(), 1)
+                   Assert.Equal(1.0F, Row(Plotted(main.Chart4), 1).Max(), 1)
+                   Ui.Finish(main)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PeriodicMeasurementsRecordTheScopesValuesAndWaves()
         Ui.Run(Sub()
                    Dim dir As String = Ui.TempDir()
                    Dim main As Form1 = Started(1)
                    Assert.False(main.Mnu_PerMeas.Enabled)
+                   Form1.PM.DeBeep = True
                    Ui.Expect(Of Frm_Measure)(Sub(f)
                                                  f.Chk_Chn1.Checked = True
                                                  f.Chk_Freq.Checked = True
@@ -245,6 +268,7 @@ Public Class ScopeTests
                                                  f.Btn_Set.PerformClick()
                                              End Sub)
                    Ui.Handler(main, "Mnu_PerMeas_Click")
+                   Assert.True(Form1.PM.DeBeep)
                    Assert.Equal("Start Meas.", main.Btn_Start.Text)
                    main.Btn_Start.PerformClick()
                    Assert.Equal("Start", main.Btn_Start.Text)
@@ -258,6 +282,19 @@ Public Class ScopeTests
                        Assert.True(IO.File.Exists(IO.Path.Combine(dir, "wave-ch1-000" & i & ".csv")))
                    Next
                    Assert.StartsWith("Stats finished recording", lines.Last())
+                   ' Recording line by line keeps a wave file for every sample, and closes the
+                   ' files it opened when a channel code is refused.
+                   Dim waves As String = Ui.TempDir()
+                   Form1.PM.DeWavefile = IO.Path.Combine(waves, "wave.csv")
+                   Form1.PM.Running = True
+                   Ui.CallPrivate(main, "RunPerMeas")
+                   Assert.Equal(3, IO.Directory.GetFiles(waves, "wave-ch1-000?.csv").Length)
+                   Form1.PM.DeChnl3 = True
+                   main.Txt_ch3.Text = "ch9"
+                   Ui.CallPrivate(main, "RunPerMeas")
+                   Form1.PM.Running = False
+                   Assert.Equal("Channel Code does not appear to be correct.", Ui.Messages.Last())
+                   Assert.StartsWith("Stats started recording for Channel 1", IO.File.ReadAllLines(IO.Path.Combine(dir, "stats-ch1.csv"))(0))
                    Ui.Finish(main)
                    Assert.Equal("3", GetSetting("ScopeComm", "PM", "DeNumData", ""))
                    Assert.Equal("True", GetSetting("ScopeComm", "PM", "DeSavewave", ""))
@@ -290,6 +327,15 @@ Public Class ScopeTests
                    main.Mnu_ManCalib.PerformClick()
                    Ui.Settle()
                    Assert.False(Form1.ManCalib1)
+                   main.Btn_GetChn1.PerformClick()
+                   Assert.Equal(1.0F, Row(Plotted(main.Chart1), 1).Max(), 1)
+                   ' Slowed down, a download shows the last trace again, not scaled a second time.
+                   Ui.Expect(Of Frm_Calib)(Sub(f)
+                                               f.Btn_Activate.PerformClick()
+                                               f.Btn_Cancel.PerformClick()
+                                           End Sub)
+                   main.Mnu_ManCalib.PerformClick()
+                   Ui.Settle()
                    main.Btn_GetChn1.PerformClick()
                    Assert.Equal(1.0F, Row(Plotted(main.Chart1), 1).Max(), 1)
                    Ui.Finish(main)
@@ -393,6 +439,10 @@ Public Class ScopeTests
                    Assert.Equal(0.5, value("Cycle RMS"), 1)
                    Assert.Equal(1, value("Pk2Pk"), 1)
                    Assert.Equal("CH2", Ask("MEASU:IMM:source?"))
+                   ' Mean watch recentres ch3, a triangle around +0.2 V at 0.5 V/div, by -0.4 div.
+                   Form1.PM.DeMeanWatch = True
+                   Ui.CallPrivate(main, "GetPMLine", "ch3", 0, 0.0F, "")
+                   Assert.Equal(-0.4, Double.Parse(Ask("ch3:Pos?"), Globalization.CultureInfo.InvariantCulture), 1)
                    Ui.Finish(main)
                End Sub)
     End Sub

@@ -63,6 +63,8 @@ Public Module Ui
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        ' A hidden dialog may have left OpenForms; it is answered anew when it shows again.
+        Handled.RemoveWhere(Function(h) Not h.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible Then Handled.Remove(f) : Continue For
             If Handled.Contains(f) OrElse Not f.Modal Then Continue For
