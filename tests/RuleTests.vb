@@ -102,7 +102,7 @@ Public Class RuleTests
         Assert.Equal("/data/runs/run", FileNames.TakeOff.FileExten("/data/runs/run.v2.csv"))
         Assert.Equal("run.v2.csv", FileNames.TakeOff.PathName("/data/runs/run.v2.csv"))
         Assert.Equal("run.csv", FileNames.TakeOff.PathName("C:\data\run.csv"))
-        Assert.Equal("", FileNames.GiveMe.PathName("run.csv"))
+        Assert.Equal(".", FileNames.GiveMe.PathName("run.csv"))
         Assert.Equal("", FileNames.GiveMe.FileExten("run"))
     End Sub
 

@@ -22,8 +22,9 @@ Module FileNames
 			Next i
 			
 			' Keeps the text before the last / or \, so "C:\data\run.txt" gives "C:\data"; a name
-			' with no separator gives "".
-			Return sFileName.Substring(0, Math.Max(i - 1, 0))
+			' with no separator is in the current folder, ".".
+			If i = 0 Then Return "."
+			Return sFileName.Substring(0, i - 1)
 			
 		End Function
 		
