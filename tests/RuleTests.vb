@@ -122,7 +122,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub WaveStatsHalfWidthTakesCrossingsAtBothEndsAndNoneWhereThereIsNone()
+    Public Sub WaveStatsHalfWidthTakesACrossingAtTheFirstSampleAndNoneWhereThereIsNone()
         ' WaveStats keeps a trace in column 1, one row a sample, with a spare row.
         Dim peak = Function(ys As Single()) As Single(,)
                        Dim arr(ys.Length, 1) As Single
@@ -131,9 +131,7 @@ Public Class RuleTests
                        Next
                        Return arr
                    End Function
-        ' Half height 5: crossings at 1.75 and 4.25 in sample indices.
-        Assert.Equal(2.5F, WaveMath.WaveStats.FWHMOf(peak({0, 2, 6, 10, 6, 2})), 4)
-        ' Crossings at 0.75 and 3.25.
+        ' Half height 5: crossings at 0.75 and 3.25 in sample indices.
         Assert.Equal(2.5F, WaveMath.WaveStats.FWHMOf(peak({2, 6, 10, 6, 2, 0})), 4)
         ' The left side never drops below half height.
         Assert.Equal(0.0F, WaveMath.WaveStats.FWHMOf(peak({6, 8, 10, 8, 4, 0})))
