@@ -7,7 +7,7 @@ namespace TVCLib
     /// The Guid must match the component's event interface.
     /// </summary>
     [Guid("DFEB0DA5-D648-11D4-9C5F-EA48B7E9393D")]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [ComImport()]
     public interface _DTvcEvents
@@ -34,7 +34,7 @@ namespace TVCLib
     /// </summary>
     [ComEventInterface(typeof(_DTvcEvents), typeof(_DTvcEvents_EventProvider))]
     [ComVisible(false)]
-    [TypeLibType(16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface _DTvcEvents_Event
     {
         event _DTvcEvents_ServiceRequestEventHandler ServiceRequest;

@@ -10,7 +10,7 @@ namespace TVCLib
     /// control's own and the member order here does not matter. The class below lists the same
     /// members in another order.
     /// </summary>
-    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("DFEB0DA4-D648-11D4-9C5F-EA48B7E9393D"), TypeLibType((short)0x1010)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("DFEB0DA4-D648-11D4-9C5F-EA48B7E9393D"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     public interface _DTvc
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -316,11 +316,9 @@ namespace TVCLib
 
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
             // Interface id of the event source whose connection point is requested.
-            Guid guid = new Guid(new byte[] { 0xa5, 13, 0xeb, 0xdf, 0x48, 0xd6, 0xd4, 0x11, 0x9c, 0x5f, 0xea, 0x48, 0xb7, 0xe9, 0x39, 0x3d});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out ppCP);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) ppCP;
+            Guid guid = typeof(_DTvcEvents).GUID;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out this.m_ConnectionPoint);
             // The list is created together with the connection point, so a null list always means
             // there is no connection point.
             this.m_aEventSinkHelpers = new ArrayList();
@@ -371,7 +369,7 @@ namespace TVCLib
     /// The source-interface string holds names separated by nulls and ends in a double null, as
     /// ComSourceInterfaces expects.
     /// </summary>
-    [ComImport, TypeLibType((short) 34), ClassInterface((short) 0), ComSourceInterfaces("TVCLib._DTvcEvents\0\0"), Guid("DFEB0DA6-D648-11D4-9C5F-EA48B7E9393D")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("TVCLib._DTvcEvents\0\0"), Guid("DFEB0DA6-D648-11D4-9C5F-EA48B7E9393D")]
     public class TvcClass : _DTvc, Tvc, _DTvcEvents_Event
     {
         // Methods
