@@ -1210,10 +1210,8 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Attribute", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            // The control's return value is held in a local and then returned as is, with no
-            // conversion.
-            object ret = this.ocx.get_Attribute(type);
-            return ret;
+            // The control's return value is returned as is, with no conversion.
+            return this.ocx.get_Attribute(type);
         }
         
         /// <summary>
@@ -1289,8 +1287,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadString", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = this.ocx.ReadString();
-            return ret;
+            return this.ocx.ReadString();
         }
         
         /// <summary>
@@ -1302,8 +1299,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Query", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = this.ocx.Query(cmd);
-            return ret;
+            return this.ocx.Query(cmd);
         }
         
         /// <summary>
@@ -1332,8 +1328,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadIEEEBlock", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object ret = this.ocx.ReadIEEEBlock(dataType, byteOrder, maxElements);
-            return ret;
+            return this.ocx.ReadIEEEBlock(dataType, byteOrder, maxElements);
         }
         
         /// <summary>
@@ -1346,8 +1341,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadList", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object ret = this.ocx.ReadList(dataType, listSeperator);
-            return ret;
+            return this.ocx.ReadList(dataType, listSeperator);
         }
         
         /// <summary>
@@ -1359,8 +1353,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadPartialString", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = this.ocx.ReadPartialString(length);
-            return ret;
+            return this.ocx.ReadPartialString(length);
         }
         
         /// <summary>
@@ -1386,8 +1379,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadByteArray", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object ret = this.ocx.ReadByteArray(maxElements);
-            return ret;
+            return this.ocx.ReadByteArray(maxElements);
         }
         
         /// <summary>
@@ -1400,8 +1392,7 @@ namespace AxTVCLib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("StatusDescriptor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string ret = this.ocx.StatusDescriptor(status);
-            return ret;
+            return this.ocx.StatusDescriptor(status);
         }
         
         /// <summary>

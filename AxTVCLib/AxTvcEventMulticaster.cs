@@ -19,10 +19,9 @@ namespace AxTVCLib
 
 		public virtual void ServiceRequest()
 		{
-			System.EventArgs e = new System.EventArgs();
 			// Passes the wrapper itself as sender, so handlers see the hosting control rather than
 			// this sink object.
-			parent.RaiseOnServiceRequest(parent,e);
+			parent.RaiseOnServiceRequest(parent, new System.EventArgs());
 		}
 	}
 }
