@@ -1,10 +1,6 @@
-Imports Scope
-Imports ScopeComm
-Imports TVC
 Imports System.Drawing.Printing
 Imports System.Math
 Imports System.ComponentModel
-Imports ScopeData.Loader
 Imports System.Xml.Serialization
 Imports System.Runtime.InteropServices
 Imports System.Runtime.Remoting

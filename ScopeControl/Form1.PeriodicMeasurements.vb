@@ -1,12 +1,7 @@
 Imports TVCLib
-Imports FileNames
 Imports System.IO
-Imports PlotIO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-
-#Region " Windows Form Designer generated code "
-#End Region
 
     Private Sub RunPerMeas()
         'This function is nearly identical to RunPeriodMeas() except

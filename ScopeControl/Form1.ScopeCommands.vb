@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports TVCLib.TvcStatusConst
 Imports Microsoft.VisualBasic.ControlChars
 
 Partial Public Class Form1

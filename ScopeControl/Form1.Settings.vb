@@ -1,13 +1,10 @@
 Imports AxTVCLib
 Imports Microsoft.VisualBasic.Compatibility.VB6
 Imports System.IO
-Imports Sys_Post
-Imports PlotIO
 Imports System.Management
 
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
-
 
 #Region " Registry Routines "
 
@@ -367,9 +364,5 @@ ErrorHandler2:
     Private Sub Mnu_wv10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_wv10.Click
         Call OpenData(Mnu_wv10.Text)
     End Sub
-
-#Region " Windows Form Designer generated code "
-
-#End Region
 
 End Class

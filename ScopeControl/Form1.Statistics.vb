@@ -1,5 +1,4 @@
 Imports System.Math
-Imports ScopeControl.clsCommonRoutines
 Imports Microsoft.VisualBasic.Compatibility.VB6
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

@@ -3,10 +3,6 @@ Imports TVCLib
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     Private Sub Btn_SaveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_SaveData.Click
         Dim err As Integer = 0
         Dim filename As String = ""
