@@ -18,7 +18,7 @@ Partial Public Class Form1
     ''' stored waveforms or to one waveform and a constant. The result is graphed into the slot
     ''' typed on the form, and the operation is logged.
     ''' </summary>
-    Private Sub Mnu_ImageMath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_WaveMath.Click
+    Private Sub Mnu_WaveMath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_WaveMath.Click
 
         Dim constant As Single
         Dim array1(,) As Single

@@ -326,7 +326,7 @@ endloop:
     ''' header.
     ''' </summary>
     Private Function GetPMLine(ByRef chnl As String, ByRef count As Integer, ByRef starttime As Single, ByRef wfile As String) As String
-        Dim Reply, ch, ret As String
+        Dim Reply, ch As String
         Dim line As String = count.ToString & ", "
         ch = chnl
         Reply = ""
@@ -403,8 +403,7 @@ endloop:
         ' the next sample.
         If PM.DeMeanWatch Then CheckForClipMean(ch)
         If PM.DePeakwatch Then CheckForClipPeak(ch)
-        ret = line
-        Return ret
+        Return line
     End Function
     ''' <summary>
     ''' Moves the channel's vertical position against its mean, to recentre the trace. The result is

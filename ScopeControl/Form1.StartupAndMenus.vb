@@ -472,8 +472,8 @@ ErrHandler:
 
     Private Sub Mnu_Reset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_Reset.Click
         ' The lock is released only if one is held, before the device is cleared.
-        Dim LockMenuDelete As Integer = mytvc.LockState
-        If LockMenuDelete > 0 Then
+        Dim lockstate As Integer = mytvc.LockState
+        If lockstate > 0 Then
 
             mytvc.Unlock()
         End If

@@ -406,45 +406,45 @@ Err_Text2Array:
     ''' caller's variable is lowercased.
     ''' </summary>
     Public Shared Function WaveformPara(ByRef chnl As String, ByRef info As String) As String
-        Dim qaes As String = ""
+        Dim query As String = ""
         Dim udp As String = ""
         info = info.ToLower
         WaveformPara = udp
         If WfmCmd = 1 Then
-            qaes = "WFMPre:" & info & "?"
-            mytvc.WriteString(qaes)
+            query = "WFMPre:" & info & "?"
+            mytvc.WriteString(query)
             udp = mytvc.ReadString
             WaveformPara = udp
         End If
         If WfmCmd = 2 Then
             If info = "nr_pt" Then
-                qaes = "WFMPre:" & chnl & ":" & info & "?"
+                query = "WFMPre:" & chnl & ":" & info & "?"
             End If
             If info = "bit_nr" Then
-                qaes = "WFMPre:" & info & "?"
+                query = "WFMPre:" & info & "?"
             End If
             If info = "xincr" Then
-                qaes = "WFMPre:" & chnl & ":" & info & "?"
+                query = "WFMPre:" & chnl & ":" & info & "?"
             End If
             If info = "ymult" Then
-                qaes = "WFMPre:" & chnl & ":" & info & "?"
+                query = "WFMPre:" & chnl & ":" & info & "?"
             End If
             If info = "yzero" Then
-                qaes = "WFMPre:" & chnl & ":" & info & "?"
+                query = "WFMPre:" & chnl & ":" & info & "?"
             End If
             If info = "yoff" Then
-                qaes = "WFMPre:" & chnl & ":" & info & "?"
+                query = "WFMPre:" & chnl & ":" & info & "?"
             End If
             ' Both "xoff" and "xzero" ask for pt_off, so under WfmCmd 2 ScaleArray's xzero is
             ' counted in points.
             If info = "xoff" Then
-                qaes = "WFMPre:" & chnl & ":pt_off?"
+                query = "WFMPre:" & chnl & ":pt_off?"
             End If
             If info = "xzero" Then
-                qaes = "WFMPre:" & chnl & ":pt_off?"
+                query = "WFMPre:" & chnl & ":pt_off?"
             End If
 
-            mytvc.WriteString(qaes)
+            mytvc.WriteString(query)
             udp = mytvc.ReadString
 
             WaveformPara = udp

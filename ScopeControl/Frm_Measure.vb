@@ -4,15 +4,14 @@ Public Class Frm_Measure
 
     Private Sub Btn_SaveStats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_SaveStats.Click
         Dim SaveFileDialog1 As New SaveFileDialog()
-        Dim DialogResult As Short
+        Dim result As DialogResult
         On Error GoTo Data_Write_error
         SaveFileDialog1.Title = "ScopeComm: Save Stats File"
         SaveFileDialog1.Filter = "Comma Separated Value File|*.csv|Rich Text File|*.rtf"
         SaveFileDialog1.FileName = "StatsFile"
-        DialogResult = SaveFileDialog1.ShowDialog
-        ' A result of 2 is DialogResult.Cancel, so cancelling leaves the existing file name in the
-        ' text box.
-        If DialogResult = 2 Then
+        result = SaveFileDialog1.ShowDialog
+        ' Cancelling leaves the existing file name in the text box.
+        If result = DialogResult.Cancel Then
             Exit Sub
         End If
         Txt_StatsFile.Text = SaveFileDialog1.FileName
@@ -23,13 +22,13 @@ Data_Write_error:
 
     Private Sub Btn_SaveWave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_SaveWave.Click
         Dim SaveFileDialog1 As New SaveFileDialog()
-        Dim DialogResult As Short
+        Dim result As DialogResult
         On Error GoTo Data_Write_error
         SaveFileDialog1.Title = "ScopeComm: Save Wave File"
         SaveFileDialog1.Filter = "Comma-Separated-Value File (.csv)|*.csv|Text File (.txt)|*.txt"
         SaveFileDialog1.FileName = "Root Name"
-        DialogResult = SaveFileDialog1.ShowDialog
-        If DialogResult = 2 Then
+        result = SaveFileDialog1.ShowDialog
+        If result = DialogResult.Cancel Then
             Exit Sub
         End If
         Txt_WaveFIle.Text = SaveFileDialog1.FileName

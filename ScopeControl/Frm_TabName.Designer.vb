@@ -16,7 +16,7 @@ Partial Class Frm_TabName
 
     Friend WithEvents Btn_Go As System.Windows.Forms.Button
     Friend WithEvents Btn_Cancel As System.Windows.Forms.Button
-    Friend WithEvents Txt_CamName As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_TabName As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -27,7 +27,7 @@ Partial Class Frm_TabName
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Frm_TabName))
         Me.Btn_Go = New System.Windows.Forms.Button
         Me.Btn_Cancel = New System.Windows.Forms.Button
-        Me.Txt_CamName = New System.Windows.Forms.TextBox
+        Me.Txt_TabName = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
@@ -47,13 +47,13 @@ Partial Class Frm_TabName
         Me.Btn_Cancel.TabIndex = 6
         Me.Btn_Cancel.Text = "Cancel"
         '
-        'Txt_CamName
+        'Txt_TabName
         '
-        Me.Txt_CamName.Location = New System.Drawing.Point(78, 48)
-        Me.Txt_CamName.Name = "Txt_CamName"
-        Me.Txt_CamName.Size = New System.Drawing.Size(112, 20)
-        Me.Txt_CamName.TabIndex = 5
-        Me.Txt_CamName.Text = "Graph Name"
+        Me.Txt_TabName.Location = New System.Drawing.Point(78, 48)
+        Me.Txt_TabName.Name = "Txt_TabName"
+        Me.Txt_TabName.Size = New System.Drawing.Size(112, 20)
+        Me.Txt_TabName.TabIndex = 5
+        Me.Txt_TabName.Text = "Graph Name"
         '
         'Label1
         '
@@ -70,7 +70,7 @@ Partial Class Frm_TabName
         Me.ClientSize = New System.Drawing.Size(272, 116)
         Me.Controls.Add(Me.Btn_Go)
         Me.Controls.Add(Me.Btn_Cancel)
-        Me.Controls.Add(Me.Txt_CamName)
+        Me.Controls.Add(Me.Txt_TabName)
         Me.Controls.Add(Me.Label1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False

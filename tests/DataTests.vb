@@ -163,7 +163,7 @@ Public Class DataTests
                                                   f.Txt_Result.Text = "Ch1-G9"
                                                   f.Btn_Go.PerformClick()
                                               End Sub)
-                   Ui.Handler(main, "Mnu_ImageMath_Click")
+                   Ui.Handler(main, "Mnu_WaveMath_Click")
                    ' Graph 9 is graph 1 upside down, so the difference is twice graph 1.
                    Assert.Equal(2 * Arr(main, 1)(1, 300), Arr(main, 5)(1, 300), 4)
                    Assert.Equal("Ch1-G9", main.Tab1.TabPages(4).Text)
@@ -174,7 +174,7 @@ Public Class DataTests
                                                   f.Txt_GN.Text = "7"
                                                   f.Close()
                                               End Sub)
-                   Ui.Handler(main, "Mnu_ImageMath_Click")
+                   Ui.Handler(main, "Mnu_WaveMath_Click")
                    Assert.Equal(seventh, main.Tab1.TabPages(6).Text)
                    Ui.Expect(Of Frm_WaveMath)(Sub(f)
                                                   f.Lst_Oper1.SelectedIndex = 9
@@ -183,7 +183,7 @@ Public Class DataTests
                                                   f.Txt_GN.Text = "6"
                                                   f.Btn_Go.PerformClick()
                                               End Sub)
-                   Ui.Handler(main, "Mnu_ImageMath_Click")
+                   Ui.Handler(main, "Mnu_WaveMath_Click")
                    Assert.Equal(3 * Arr(main, 10)(1, 300), Arr(main, 6)(1, 300), 4)
                    Ui.Files.Enqueue(WaveFile(dir, "short.csv", 100, 0.00001, 0))
                    main.Mnu_Graph3.PerformClick()
@@ -198,7 +198,7 @@ Public Class DataTests
                                                       f.Opt_Sum.Checked = True
                                                       f.Btn_Go.PerformClick()
                                                   End Sub)
-                       Ui.Handler(main, "Mnu_ImageMath_Click")
+                       Ui.Handler(main, "Mnu_WaveMath_Click")
                    Next
                    Assert.Equal({"Data Sets do not have the same dimensions.  Operation cannot be performed.", "Data Sets do not have the same time base.  Operation cannot be performed."}, Ui.Messages.Skip(Ui.Messages.Count - 2))
                    ' At its fourth opening the second operand list still names each graph once.
