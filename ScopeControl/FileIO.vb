@@ -11,17 +11,13 @@ Module FileIO
 		
 		Public Shared Function AsAscii(ByRef file As String, ByRef text As String) As Boolean
 			Dim outfile As System.IO.StreamWriter
-			Dim aOut As Boolean
-			
-			aOut = False
 			
 			' False overwrites any existing file, and Encoding.Default writes text in the system's
 			' ANSI code page.
 			outfile = New System.IO.StreamWriter(file, False, System.Text.Encoding.Default)
 			outfile.Write(text)
 			outfile.Close()
-			aOut = True
-			Return aOut
+			Return True
 		End Function
 	End Class
 	
