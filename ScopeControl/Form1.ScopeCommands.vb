@@ -156,8 +156,7 @@ Partial Public Class Form1
 
         mytvc.WriteString("TRIGGER")
         ' Panel 0 shows the short state. Panel 1 holds the longer progress text.
-        Dim dum As String = "Trigger Sent"
-        StatusBar1.Panels.Item(0).Text = dum
+        StatusBar1.Panels.Item(0).Text = "Trigger Sent"
         Logger.Input.Add2Log("Trigger signal was sent to oscilloscope.")
 
     End Sub
@@ -317,11 +316,9 @@ Handler:
         mytvc.WriteString(chan & ":Scale?")
         dumstr = mytvc.ReadString
 
-        Dim templong As Single
-        templong = myscale
         ' The "E" format always writes scientific notation, for example 4.750000E-001, whatever
         ' the size of the value.
-        mytvc.WriteString(chan & ":Scale " & templong.ToString("E"))
+        mytvc.WriteString(chan & ":Scale " & myscale.ToString("E"))
         mytvc.WriteString(chan & ":Pos " & mypos.ToString("E"))
 
         Exit Function

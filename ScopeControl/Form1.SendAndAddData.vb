@@ -234,15 +234,12 @@ l1:
     End Sub
 
     Private Sub Mnu_Help1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_Help1.Click
-        Dim ApSTR As String
         Dim ApProcess As New System.Diagnostics.Process
         On Error GoTo LL
 
         ' This relative name is resolved against the current working directory. Process.Start
         ' hands it to the shell, so Windows needs a program associated with .hlp files.
-        ApSTR = "SCOPECOMM.HLP"
-
-        ApProcess.StartInfo.FileName = ApSTR
+        ApProcess.StartInfo.FileName = "SCOPECOMM.HLP"
         ApProcess.StartInfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Minimized
         ApProcess.Start()
         ' Close releases the Process object's resources only; the help window stays open.

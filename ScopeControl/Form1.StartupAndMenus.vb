@@ -454,12 +454,10 @@ ErrHandler:
 
     Private Sub Mnu_Help_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_Help.Click
         Dim myProcess As System.Diagnostics.Process = New System.Diagnostics.Process
-        Dim strUserEntry As String
         On Error GoTo ErrHandler
         ' The relative name resolves against the working directory. Start opens it through the
         ' file association.
-        strUserEntry = "SCOPECOMM.HLP" 'This path will need to be changed when layout is a bit more robust.  Perhaps find a way to store a variable someplace.
-        myProcess.StartInfo.FileName = strUserEntry
+        myProcess.StartInfo.FileName = "SCOPECOMM.HLP" 'This path will need to be changed when layout is a bit more robust.  Perhaps find a way to store a variable someplace.
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
         myProcess.Start()
         ' Close only releases this handle. The help window stays open.
@@ -472,8 +470,7 @@ ErrHandler:
 
     Private Sub Mnu_Reset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_Reset.Click
         ' The lock is released only if one is held, before the device is cleared.
-        Dim lockstate As Integer = mytvc.LockState
-        If lockstate > 0 Then
+        If mytvc.LockState > 0 Then
 
             mytvc.Unlock()
         End If
@@ -528,8 +525,7 @@ ErrHandler:
     Private Sub Mnu_GetStats_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mnu_GetStats.Click
         ' The 2 x 2 placeholder is used only when the Tag matches no tab. A tab never loaded
         ' leaves arb1arr Nothing, and UBound then raises an error, which goes to ErrHandler.
-        Dim tester(1, 1) As Single
-        Dim arb1arr(,) As Single = tester
+        Dim arb1arr(1, 1) As Single
         On Error GoTo ErrHandler
 
         If Me.Tab1.SelectedTab.Tag = 1 Then arb1arr = ch1arr
@@ -546,18 +542,18 @@ ErrHandler:
 
         Dim imin As Integer = 0
         Dim imax As Integer = 0
-        Dim idummy As Integer = 0
+        Dim points As Integer = 0
         Dim FWHM_IO As Single
         Dim MaxTW As Single
         Dim MinTW As Single
         Dim AvgTW As Single
         Dim numElem As Integer = UBound(arb1arr, 2)
         Dim AvgText As String
-        ' imax, imin and idummy start at 0 and are printed after these calls, beside the max, the
+        ' imax, imin and points start at 0 and are printed after these calls, beside the max, the
         ' min and the point count.
         MaxTW = MaxOf(arb1arr, imax)
         MinTW = MinOf(arb1arr, imin)
-        AvgTW = MeanOf(arb1arr, idummy)
+        AvgTW = MeanOf(arb1arr, points)
         FWHM_IO = FWHMOf(arb1arr)
 
 
@@ -566,7 +562,7 @@ ErrHandler:
         AvgText = "Max     " & MaxTW & "     " & imax & vbCrLf
         AvgText = AvgText & "Min     " & MinTW & "     " & imin & vbCrLf
         AvgText = AvgText & "Mean    " & AvgTW & vbCrLf
-        AvgText = AvgText & "No. Points   " & idummy & vbCrLf
+        AvgText = AvgText & "No. Points   " & points & vbCrLf
         Dim newString As String
         newString = "FWHM    " & FWHM_IO
         ' An FWHM of exactly 0 is reported as an error, so a true zero width cannot be told apart
